@@ -1,0 +1,2 @@
+Partial Class dsSMSReport
+End Class
