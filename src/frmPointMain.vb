@@ -21,7 +21,7 @@ Public Class frmPointMain
     End Sub
     Private Sub LoadLanguage()
         ' Any other language value keeps the English text set in the designer.
-        If LC = EnuLanguage.CHINESE Then
+        If LC = Language.Chinese Then
             Me.Text = "进入顾客卡号"
 
             Me.Label1.Text = "顾客卡号"
@@ -48,7 +48,7 @@ Public Class frmPointMain
             Dim intCustomerID As Integer = 0
             'check expired card
             If CardExpired() Then
-                If LC = EnuLanguage.ENGLISH Then
+                If LC = Language.English Then
                     ShowWarning("Card Expired", "Warning")
                 Else
                     ShowWarning("会员卡已经过期", "警告")
@@ -64,7 +64,7 @@ Public Class frmPointMain
                     ' ShowDialog is modal, so the box is cleared only after point entry closes.
                     txtCardID.Clear()
                 Else
-                    If LC = EnuLanguage.ENGLISH Then
+                    If LC = Language.English Then
                         ShowWarning("Card ID Not Exist", "Warning")
                     Else
                         ShowWarning("会员卡号不正确", "警告")
@@ -76,7 +76,7 @@ Public Class frmPointMain
             End If
 
         Else
-            If LC = EnuLanguage.ENGLISH Then
+            If LC = Language.English Then
                 ShowWarning("Please Scan Card ID", "Warning")
             Else
                 ShowWarning("请刷入你的卡", "警告")

@@ -513,4 +513,40 @@ Module modMain
         End Try
     End Function
 
+
+    ' The language held in LC (and Setting.LanguageChose).
+    Public Enum Language
+        English = 0
+        Chinese = 1
+    End Enum
+
+    ''' <summary>
+    ''' An open connection to data.accdb beside the program.
+    ''' </summary>
+    Public Function GetConnection() As OleDb.OleDbConnection
+        Dim conn As New OleDb.OleDbConnection("Provider=Microsoft.ACE.OLEDB.12.0;Data Source=" & Application.StartupPath & "\data.accdb")
+        conn.Open()
+        Return conn
+    End Function
+
+    ''' <summary>
+    ''' True, with the child brought to the front, when an MDI child of that name is open in the
+    ''' main window. frmParent is the main window or one of its children.
+    ''' </summary>
+    Public Function IsMdiChildExist(ByVal frmParent As Form, ByVal strName As String) As Boolean
+        If Not frmParent.IsMdiContainer Then frmParent = g_frmMain
+        For Each frmChild As Form In frmParent.MdiChildren
+            If frmChild.Name = strName Then
+                frmChild.Activate()
+                Return True
+            End If
+        Next
+        Return False
+    End Function
+
+    Public Sub ShowMdiForm(ByVal frm As Form)
+        frm.MdiParent = g_frmMain
+        frm.Show()
+    End Sub
+
 End Module

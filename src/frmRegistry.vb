@@ -1,0 +1,4 @@
+' Placeholder until its issue brings the real form: only the members its callers use.
+Public Class frmRegistry
+    Inherits Form
+End Class

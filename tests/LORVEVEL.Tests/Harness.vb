@@ -1,0 +1,72 @@
+Imports System.IO
+Imports Mono.Data.Sqlite
+
+' The tests drive the program's own forms on one thread, one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Public Module Harness
+
+    ''' <summary>
+    ''' A fresh data file beside the tests (Application.StartupPath, where GetConnection looks),
+    ''' made from the program's schema script.
+    ''' </summary>
+    Public Sub FreshData()
+        Dim dataFile As String = IO.Path.Combine(Application.StartupPath, "data.accdb")
+        SqliteConnection.ClearAllPools()
+        File.Delete(dataFile)
+        Using conn As New SqliteConnection("Data Source=" & dataFile)
+            conn.Open()
+            Using cmd As New SqliteCommand(File.ReadAllText(IO.Path.Combine(Application.StartupPath, "data.sql")), conn)
+                cmd.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+
+    ''' <summary>Runs SQL on the data file and gives the first column of the first row.</summary>
+    Public Function Scalar(ByVal sql As String) As Object
+        Using conn As New SqliteConnection("Data Source=" & IO.Path.Combine(Application.StartupPath, "data.accdb"))
+            conn.Open()
+            Using cmd As New SqliteCommand(sql, conn)
+                Return cmd.ExecuteScalar()
+            End Using
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' Runs action on the form of type T as soon as it is open, e.g. a dialog inside ShowDialog.
+    ''' </summary>
+    Public Sub WhenShown(Of T As Form)(ByVal action As Action(Of T))
+        Dim tmr As New Timer With {.Interval = 50}
+        AddHandler tmr.Tick, Sub()
+                                 For Each frm As Form In Application.OpenForms
+                                     If TypeOf frm Is T AndAlso frm.Visible Then
+                                         tmr.Stop()
+                                         tmr.Dispose()
+                                         action(DirectCast(frm, T))
+                                         Exit For
+                                     End If
+                                 Next
+                             End Sub
+        tmr.Start()
+    End Sub
+
+    ''' <summary>Answers the next warning, giving back a holder of its text.</summary>
+    Public Function ExpectWarning() As List(Of String)
+        Dim seen As New List(Of String)
+        WhenShown(Of frmWarning)(Sub(frm)
+                                     seen.Add(frm.lblMessage.Text)
+                                     frm.btnOK.PerformClick()
+                                 End Sub)
+        Return seen
+    End Function
+
+    ''' <summary>Lets the forms handle what is waiting for them (loads, timers).</summary>
+    Public Sub Pump(Optional ByVal milliseconds As Integer = 200)
+        Dim until As Date = Now.AddMilliseconds(milliseconds)
+        Do While Now < until
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+    End Sub
+
+End Module
