@@ -1,4 +1,21 @@
-' Placeholder until its issue brings the real form: only the members its callers use.
 Public Class frmAbout
-    Inherits Form
+
+    Private Sub frmAbout_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        If LC = 1 Then
+            Me.Text = "关于"
+            btnClose.Text = "关闭"
+        End If
+        btnClose.Image = My.Resources.resImage.Close
+        lblProductName.Text = Application.ProductName
+        lblVersion.Text = "Version " & Application.ProductVersion
+    End Sub
+
+    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
+        Me.Close()
+    End Sub
+
+    Private Sub frmAbout_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.Escape Then btnClose_Click(sender, e)
+    End Sub
+
 End Class

@@ -60,6 +60,40 @@ Public Module Harness
         Return seen
     End Function
 
+    ''' <summary>
+    ''' Starts the program as its start does, on a fresh data file: the licence dialog, answered
+    ''' with Demo, then the login, answered with the given user.
+    ''' </summary>
+    Public Function StartProgram(Optional ByVal user As String = "admin", Optional ByVal password As String = "admin") As frmMain
+        WhenShown(Of frmRegistry)(Sub(frm) frm.btnDemo.PerformClick())
+        WhenShown(Of frmLogin)(Sub(frm)
+                                   frm.txtUserName.Text = user
+                                   frm.txtPassword.Text = password
+                                   frm.btnLogin.PerformClick()
+                               End Sub)
+        Dim main As New frmMain
+        main.Show()
+        Pump()
+        Return main
+    End Function
+
+    ''' <summary>The open MDI child of type T in the main window.</summary>
+    Public Function Child(Of T As Form)(ByVal main As frmMain) As T
+        Return main.MdiChildren.OfType(Of T)().First()
+    End Function
+
+    ''' <summary>The texts of a list view's rows, one column.</summary>
+    Public Function Column(ByVal lvw As ListView, ByVal index As Integer) As List(Of String)
+        Return lvw.Items.Cast(Of ListViewItem)().Select(Function(item) item.SubItems(index).Text).ToList()
+    End Function
+
+    ''' <summary>Runs action, which shows a warning, and gives back the warning's text.</summary>
+    Public Function ExpectWarningNow(ByVal action As Action) As List(Of String)
+        Dim seen As List(Of String) = ExpectWarning()
+        action()
+        Return seen
+    End Function
+
     ''' <summary>Lets the forms handle what is waiting for them (loads, timers).</summary>
     Public Sub Pump(Optional ByVal milliseconds As Integer = 200)
         Dim until As Date = Now.AddMilliseconds(milliseconds)
