@@ -94,6 +94,13 @@ Public Module Harness
         Return seen
     End Function
 
+    ''' <summary>Picks a list row and activates it, as a double-click does.</summary>
+    Public Sub Activate(ByVal lvw As ListView, ByVal index As Integer)
+        lvw.Items(index).Selected = True
+        lvw.Items(index).Focused = True
+        GetType(ListView).GetMethod("OnItemActivate", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lvw, {EventArgs.Empty})
+    End Sub
+
     ''' <summary>Lets the forms handle what is waiting for them (loads, timers).</summary>
     Public Sub Pump(Optional ByVal milliseconds As Integer = 200)
         Dim until As Date = Now.AddMilliseconds(milliseconds)
