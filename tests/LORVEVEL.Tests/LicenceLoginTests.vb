@@ -61,4 +61,42 @@ Public Class LicenceLoginTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub DisconnectClosesTheChildrenAndAsksForALoginAgain()
+        FreshData()
+        Dim main As frmMain = StartProgram()
+        Try
+            main.btnCustomer.PerformClick()
+            Dim asked As Boolean
+            WhenShown(Of frmLogin)(Sub(frm)
+                                       asked = True
+                                       frm.btnCancel.PerformClick()
+                                   End Sub)
+            main.btnDisconnect.PerformClick()
+            Assert.True(asked)
+            Assert.Empty(main.MdiChildren)
+            Assert.False(main.btnCustomer.Enabled)
+            Assert.True(main.btnConnect.Visible)
+        Finally
+            main.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AboutShowsTheNameAndVersion()
+        FreshData()
+        Dim main As frmMain = StartProgram()
+        Dim shown As String = ""
+        Try
+            WhenShown(Of frmAbout)(Sub(frm)
+                                       shown = frm.lblProductName.Text & " " & frm.lblVersion.Text
+                                       frm.btnClose.PerformClick()
+                                   End Sub)
+            main.btnAbout.PerformClick()
+            Assert.Equal("LORVEVEL Version " & Application.ProductVersion, shown)
+        Finally
+            main.Close()
+        End Try
+    End Sub
+
 End Class
