@@ -175,6 +175,7 @@ Namespace Global.System.Data.OleDb
                 code = Regex.Replace(code, "\bNow\b(\s*\(\s*\))?", "datetime('now','localtime')", RegexOptions.IgnoreCase)
                 code = Regex.Replace(code, "\bDate\s*\(\s*\)", "date('now','localtime')", RegexOptions.IgnoreCase)
                 code = Regex.Replace(code, "\bLen\s*\(", "length(", RegexOptions.IgnoreCase)
+                code = Regex.Replace(code, "@@IDENTITY\b", "last_insert_rowid()", RegexOptions.IgnoreCase)
                 parts(i) = code
             Next
             Return String.Join("'", parts)
