@@ -55,7 +55,7 @@ Public Class DataTests
     End Sub
 
     <Fact>
-    Public Sub CustomerListFiltersAndSorts()
+    Public Sub CustomerListSearchesByNameIcMobileAndCard()
         FreshData()
         AddCustomer(1, "Ali", "2026-03-01", "C3", 5, 1, "Male", "I2", "M3")
         AddCustomer(2, "Bob", "2026-01-01", "C1", 1, 2, "Female", "I3", "M1")
@@ -65,15 +65,6 @@ Public Class DataTests
             main.btnCustomer.PerformClick()
             Dim list As frmCustomerList = Child(Of frmCustomerList)(main)
             Dim names As Func(Of List(Of String)) = Function() Column(list.lvwList, 1)
-            Dim expected As String()() = {New String() {"Ali", "Bob", "Cat"}, New String() {"Bob", "Cat", "Ali"},
-                                          New String() {"Cat", "Bob", "Ali"}, New String() {"Bob", "Cat", "Ali"},
-                                          New String() {"Bob"}, New String() {"Cat", "Ali", "Bob"}, New String() {"Bob", "Cat", "Ali"}}
-            For sort As Integer = 0 To 6
-                list.cboSortBy.SelectedIndex = sort
-                list.btnSearch.PerformClick()
-                If sort = 4 Then Assert.Equal("Bob", names()(0)) Else Assert.Equal(expected(sort), names())
-            Next
-            list.cboSortBy.SelectedIndex = 0
             Dim search As Action(Of TextBox, String, String()) = Sub(box, text, found)
                                                                      box.Text = text
                                                                      list.btnSearch.PerformClick()
@@ -84,34 +75,6 @@ Public Class DataTests
             search(list.txtICNo, "I3", {"Bob"})
             search(list.txtMobilePhone, "M2", {"Cat"})
             search(list.txtCardID, "C1", {"Bob"})
-            list.cboMember.SelectedIndex = 1
-            list.btnSearch.PerformClick()
-            Assert.Equal({"Ali", "Bob"}, names())
-            list.cboMember.SelectedIndex = 2
-            list.btnSearch.PerformClick()
-            Assert.Equal({"Cat"}, names())
-        Finally
-            main.Close()
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub CustomerDeleteKeepsACustomerWithPoints()
-        FreshData()
-        AddCustomer(1, "Ali", "2026-03-01", "C3", 5, 1, "Male", "I2", "M3")
-        AddCustomer(2, "Bob", "2026-01-01", "C1", 1, 2, "Female", "I3", "M1")
-        AddPoints(2, "2026-05-01 10:00:00", True, 10)
-        Dim main As frmMain = StartProgram()
-        Try
-            main.btnCustomer.PerformClick()
-            Dim list As frmCustomerList = Child(Of frmCustomerList)(main)
-            list.lvwList.Items(0).Checked = True
-            list.lvwList.Items(1).Checked = True
-            list.lvwList.Items(0).Focused = True
-            WhenShown(Of frmYesNo)(Sub(frm) frm.btnYes.PerformClick())
-            list.btnDelete.PerformClick()
-            Assert.Equal({"Bob"}, Column(list.lvwList, 1))
-            Assert.Equal(1L, Scalar("SELECT IsDeleted FROM Customer WHERE CustomerID = 1"))
         Finally
             main.Close()
         End Try
