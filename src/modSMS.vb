@@ -31,7 +31,7 @@ Module modSMS
                                                      & "&languagetype=" & Lang _
                                                      & "&message=" & msg & ""
 
-                data = Len(stringPost)
+                data = System.Text.Encoding.UTF8.GetByteCount(stringPost)
             End If
 
 
@@ -132,6 +132,8 @@ Module modSMS
 
 
             Dim output As String = streamIn.ReadToEnd()
+            streamIn.Close()
+            response.Close()
 
             result = output
 
