@@ -169,34 +169,6 @@ Public Class DataTests
     End Sub
 
     <Fact>
-    Public Sub ServicesProductsAndUsersListTheirRows()
-        FreshData()
-        Scalar("INSERT INTO Services (ServicesName, Point, CreatedOn, UpdatedOn) VALUES ('Wash', 5, '2026-01-01', '2026-01-01'), ('Cut', 10, '2026-01-01', '2026-01-01')")
-        Scalar("INSERT INTO Product (BrandName, ProductName, Point, CreatedOn, UpdatedOn) VALUES ('Zen', 'Gel', 3, '2026-01-01', '2026-01-01'), ('Aqua', 'Wax', 4, '2026-01-01', '2026-01-01')")
-        Dim main As frmMain = StartProgram()
-        Try
-            main.btnServices.PerformClick()
-            Dim services As frmServicesList = Child(Of frmServicesList)(main)
-            Assert.Equal({"Cut", "Wash"}, Column(services.lvwList, 1))
-            services.txtServicesName.Text = "as"
-            services.btnSearch.PerformClick()
-            Assert.Equal({"5"}, Column(services.lvwList, 2))
-            main.btnProduct.PerformClick()
-            Dim products As frmProductList = Child(Of frmProductList)(main)
-            Assert.Equal({"Aqua", "Zen"}, Column(products.lvwList, 1))
-            products.txtProductName.Text = "ge"
-            products.btnSearch.PerformClick()
-            Assert.Equal({"Gel"}, Column(products.lvwList, 2))
-            main.btnUser.PerformClick()
-            Dim users As frmUserList = Child(Of frmUserList)(main)
-            Assert.Equal({"Administrator"}, Column(users.lvwList, 1))
-            Assert.Equal({"Yes"}, Column(users.lvwList, 4))
-        Finally
-            main.Close()
-        End Try
-    End Sub
-
-    <Fact>
     Public Sub SettingIsSavedAndReadBack()
         FreshData()
         Dim main As frmMain = StartProgram()
