@@ -360,7 +360,7 @@ Public Class frmReport
                 If Language <> String.Empty Then strwhere &= " AND Customer.PreferLanguage = ? " : values.Add(Language)
                 ' The referrer is inlined as an integer and has no ? mark, so it adds nothing to
                 ' values. This keeps the parameter order intact.
-                If Refer > 0 Then strwhere &= " AND Customer.ReferBy = " & Refer & " "
+                If Refer > 0 Then strwhere &= " AND Customer.RefererID = " & Refer & " "
                 If PostCode <> String.Empty Then strwhere &= " AND Customer.PostCode = ? " : values.Add(PostCode)
                 If City <> String.Empty Then strwhere &= " AND Customer.City = ? " : values.Add(City)
                 If State <> String.Empty Then strwhere &= " AND Customer.State = ? " : values.Add(State)
@@ -420,7 +420,7 @@ Public Class frmReport
                 If Races <> String.Empty Then strwhere &= " AND Customer.Races = ? " : values.Add(Races)
                 If Religion <> String.Empty Then strwhere &= " AND Customer.Religion = ? " : values.Add(Religion)
                 If Language <> String.Empty Then strwhere &= " AND Customer.PreferLanguage = ? " : values.Add(Language)
-                If Refer > 0 Then strwhere &= " AND Customer.ReferBy = " & Refer & " "
+                If Refer > 0 Then strwhere &= " AND Customer.RefererID = " & Refer & " "
                 If PostCode <> String.Empty Then strwhere &= " AND Customer.PostCode = ? " : values.Add(PostCode)
                 If City <> String.Empty Then strwhere &= " AND Customer.City = ? " : values.Add(City)
                 If State <> String.Empty Then strwhere &= " AND Customer.State = ? " : values.Add(State)
