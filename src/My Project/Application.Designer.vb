@@ -16,6 +16,15 @@ Namespace My
         Protected Overrides Sub OnCreateMainForm()
             Me.MainForm = Global.LORVEVEL.frmMain
         End Sub
+
+        ' When the licence dialog is closed, frmMain_Load ends the program with Application.Exit
+        ' before the main window is shown; Mono then fails to show the closed window.
+        Protected Overrides Sub OnRun()
+            Try
+                MyBase.OnRun()
+            Catch ex As ObjectDisposedException When Not bolRegistry And Not blnDemo
+            End Try
+        End Sub
     End Class
 
 End Namespace
