@@ -561,8 +561,8 @@ Public Class frmCustomerList
 
             Dim strCustomerName As String = txtCustomerName.Text.Trim
             ' Point is the sum of collected points minus the sum of used points, so 120 collected
-            ' and 20 used gives 100. If either side has no rows, its SUM is NULL and so is Point.
-            strSQL = "SELECT Customer.*,Customer_1.CustomerName AS ReferBy,(SELECT SUM(PointTotal) FROM PointTrans WHERE PointTrans.CustomerID = Customer.CustomerID AND PCollect = True) - (SELECT SUM(PointTotal) FROM PointTrans WHERE PointTrans.CustomerID = Customer.CustomerID AND PCollect = False) AS Point FROM Customer LEFT JOIN Customer AS Customer_1 ON Customer.RefererID = Customer_1.CustomerID WHERE Customer.IsDeleted = 0 "
+            ' and 20 used gives 100. A side with no rows counts as 0.
+            strSQL = "SELECT Customer.*,Customer_1.CustomerName AS ReferBy,(SELECT IIF(SUM(PointTotal) > 0, SUM(PointTotal), 0) FROM PointTrans WHERE PointTrans.CustomerID = Customer.CustomerID AND PCollect = True) - (SELECT IIF(SUM(PointTotal) > 0, SUM(PointTotal), 0) FROM PointTrans WHERE PointTrans.CustomerID = Customer.CustomerID AND PCollect = False) AS Point FROM Customer LEFT JOIN Customer AS Customer_1 ON Customer.RefererID = Customer_1.CustomerID WHERE Customer.IsDeleted = 0 "
             ' The report filters only on customer name and always sorts by name. The other search
             ' boxes, member type and sort choice are not applied here.
             If strCustomerName <> String.Empty Then strSQL = strSQL & " AND Customer.CustomerName LIKE ? "

@@ -34,7 +34,9 @@ Public Class ReportTests
         AddCustomer("Bob Lim")
         AddCustomer("Alice Tan", refererID:=1)
         AddCustomer("Carol Tan", isDeleted:=1)
+        AddCustomer("Dina Tan")
         AddPoint("Alice Tan", "2024-03-01 10:00:00", True, 120)
+        AddPoint("Dina Tan", "2024-03-01 10:00:00", True, 50)
         AddPoint("Alice Tan", "2024-03-02 10:00:00", False, 20)
         Dim main As frmMain = StartProgram()
         Try
@@ -47,12 +49,12 @@ Public Class ReportTests
             Dim frm As frmReportViewer = Viewer()
             Dim table As DataTable = frm.m_rpt.ReportTable()
             Assert.Equal("Report - CustomerList", frm.Text)
-            Assert.Equal({"Alice Tan"}, Values(table, "CustomerName"))
-            Assert.Equal({"100"}, Values(table, "Point"))
-            Assert.Equal({"Bob Lim"}, Values(table, "ReferBy"))
+            Assert.Equal({"Alice Tan", "Dina Tan"}, Values(table, "CustomerName"))
+            Assert.Equal({"100", "50"}, Values(table, "Point"))
+            Assert.Equal({"Bob Lim", ""}, Values(table, "ReferBy"))
             ' The viewer's grid shows the same rows under the table's column names.
             Dim grid As DataGridView = frm.cvwReport.Controls.OfType(Of DataGridView)().Single()
-            Assert.Equal(1, grid.Rows.Count)
+            Assert.Equal(2, grid.Rows.Count)
             Assert.Contains("Point", grid.Columns.Cast(Of DataGridViewColumn)().Select(Function(c) c.HeaderText))
         Finally
             CloseViewers()
