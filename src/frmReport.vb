@@ -481,4 +481,8 @@ Public Class frmReport
         End If
     End Sub
 
+    Private Sub chkRefer_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkRefer.CheckedChanged
+        cboReferBy.Enabled = chkRefer.Checked
+    End Sub
+
 End Class

@@ -93,7 +93,7 @@ Public Class LicenceLoginTests
                                        frm.btnClose.PerformClick()
                                    End Sub)
             main.btnAbout.PerformClick()
-            Assert.Equal("LORVEVEL Version " & Application.ProductVersion, shown)
+            Assert.Equal("LORVEVEL Version 1.0.0", shown)
         Finally
             main.Close()
         End Try

@@ -101,11 +101,11 @@ Public Class ReportTests
         ' Each customer but the first differs from the filters in one column only.
         Dim others As New Dictionary(Of String, String) From {
             {"Match", ""}, {"Gender", "'Male'"}, {"Races", "'Malay'"}, {"Religion", "'Islam'"},
-            {"PreferLanguage", "'Chinese'"}, {"RefererID", "2"}, {"PostCode", "'60000'"},
+            {"PreferLanguage", "'Chinese'"}, {"RefererID", "1"}, {"PostCode", "'60000'"},
             {"City", "'Ipoh'"}, {"State", "'Perak'"}, {"Country", "'Singapore'"},
             {"DateReg", "'2024-04-10 10:00:00'"}}
         For Each other As KeyValuePair(Of String, String) In others
-            AddCustomer(other.Key, refererID:=1)
+            AddCustomer(other.Key, refererID:=2)
             Scalar("UPDATE Customer SET Gender = 'Female', Races = 'Chinese', Religion = 'Buddhist', PreferLanguage = 'English', " &
                    "PostCode = '50000', City = 'Kuala Lumpur', State = 'Selangor', Country = 'Malaysia' WHERE CustomerName = '" & other.Key & "'")
             If other.Value <> "" Then Scalar("UPDATE Customer SET " & other.Key & " = " & other.Value & " WHERE CustomerName = '" & other.Key & "'")
@@ -124,8 +124,12 @@ Public Class ReportTests
             frm.cboRaces.Text = "Chinese"
             frm.cboReligion.Text = "Buddhist"
             frm.cboPreferLanguage.Text = "English"
+            Assert.False(frm.cboReferBy.Enabled)
             frm.chkRefer.Checked = True
-            frm.cboReferBy.SelectedValue = 1L
+            Assert.True(frm.cboReferBy.Enabled)
+            ' "Ref Two" is not first in the list, so the choice must reach the filter.
+            frm.cboReferBy.SelectedIndex = frm.cboReferBy.FindStringExact("Ref Two")
+            Assert.True(frm.cboReferBy.SelectedIndex > 0)
             frm.cboPostCode.Text = "50000"
             frm.cboCity.Text = "Kuala Lumpur"
             frm.cboState.Text = "Selangor"
