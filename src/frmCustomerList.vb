@@ -66,8 +66,10 @@ Public Class frmCustomerList
                 .Columns.Add("No", 50, HorizontalAlignment.Left)
                 .Columns.Add("Nama Pelanggan", 250, HorizontalAlignment.Left)
                 .Columns.Add("Tarikh Mendaftar", 100, HorizontalAlignment.Left)
+                .Columns.Add("ID Kad", 120, HorizontalAlignment.Left)
                 .Columns.Add("Tarikh Lahir", 80, HorizontalAlignment.Left)
                 .Columns.Add("Jantina", 80, HorizontalAlignment.Left)
+                .Columns.Add("No IC", 100, HorizontalAlignment.Left)
                 .Columns.Add("Telefon Bimbit", 100, HorizontalAlignment.Left)
                 .Columns.Add("Telefon Rumah", 100, HorizontalAlignment.Left)
                 .Columns.Add("Telefon Pejabat", 100, HorizontalAlignment.Left)
@@ -178,6 +180,14 @@ Public Class frmCustomerList
                     .Items.Add("性别")
                     .Items.Add("身份证号码")
                     .Items.Add("手提电话")
+                ElseIf LC = 2 Then
+                    .Items.Add("Nama Pelanggan")
+                    .Items.Add("Tarikh Mendaftar")
+                    .Items.Add("ID Kad")
+                    .Items.Add("Tarikh Lahir")
+                    .Items.Add("Jantina")
+                    .Items.Add("No IC")
+                    .Items.Add("Telefon Bimbit")
                 End If
             End With
         Catch ex As Exception
@@ -190,6 +200,7 @@ Public Class frmCustomerList
     ''' choice. Empty boxes add no filter.
     ''' </summary>
     Sub DisplayRecord()
+        Dim cn As OleDbConnection = Nothing
         Try
             Dim strCustomerName As String = txtCustomerName.Text.Trim
             Dim strICNo As String = txtICNo.Text.Trim
@@ -226,9 +237,9 @@ Public Class frmCustomerList
             ElseIf cboSortBy.SelectedIndex = 2 Then
                 strOrder = " ORDER BY Customer.CardID "
             ElseIf cboSortBy.SelectedIndex = 3 Then
-                ' This sorts on day first, then month, then year, so 3/12/1990 lists before
-                ' 15/1/1980.
-                strOrder = " ORDER BY Customer.BDay,Customer.BMonth,Customer.BYear "
+                ' This sorts by birth date: year, then month, then day, so 15/1/1980 lists before
+                ' 3/12/1990.
+                strOrder = " ORDER BY Customer.BYear,Customer.BMonth,Customer.BDay "
             ElseIf cboSortBy.SelectedIndex = 4 Then
                 strOrder = " ORDER BY Customer.Gender "
             ElseIf cboSortBy.SelectedIndex = 5 Then
@@ -238,7 +249,6 @@ Public Class frmCustomerList
             End If
             strSQL = strSQL & strOrder
 
-            Dim cn As OleDbConnection
             Dim ds As DataSet
             Dim da As OleDbDataAdapter
 
@@ -296,8 +306,8 @@ Public Class frmCustomerList
                     itmx.SubItems.Add(item)
 
                     Dim sex As String = ""
-                    ' With LC 1, any value other than "Male", empty included, shows the female
-                    ' label. With LC 2, the gender column is left blank.
+                    ' With LC 1 and 2, any value other than "Male", empty included, shows the
+                    ' female label.
                     If LC = 0 Then
                         sex = ProcessNull.GetString(dv.Item(i).Row("Gender"))
                     ElseIf LC = 1 Then
@@ -305,6 +315,12 @@ Public Class frmCustomerList
                             sex = "男生"
                         Else
                             sex = "女生"
+                        End If
+                    ElseIf LC = 2 Then
+                        If ProcessNull.GetString(dv.Item(i).Row("Gender")) = "Male" Then
+                            sex = "Lelaki"
+                        Else
+                            sex = "Perempuan"
                         End If
                     End If
                     item = New ListViewItem.ListViewSubItem
@@ -383,6 +399,7 @@ Public Class frmCustomerList
             btnEdit.Enabled = False
             btnPoint.Enabled = False
         Catch ex As Exception
+            If cn IsNot Nothing Then cn.Close()
             ErrorLog.ShowError(Me.Name, "DisplayRecord", ex.Source, ex.Message)
         End Try
     End Sub
@@ -396,7 +413,7 @@ Public Class frmCustomerList
     End Sub
 
     ''' <summary>
-    ''' Opens the edit dialog for the focused row. Any error, such as no focused item, is swallowed.
+    ''' Opens the edit dialog for the focused row. Any error, such as no focused item, is shown.
     ''' </summary>
     Private Sub OpenRecord()
         Try
@@ -414,7 +431,7 @@ Public Class frmCustomerList
             frmEdit.StartPosition = FormStartPosition.CenterScreen
             frmEdit.ShowDialog()
         Catch ex As Exception
-
+            ErrorLog.ShowError(Me.Name, "OpenRecord", ex.Source, ex.Message)
         End Try
     End Sub
 
@@ -450,14 +467,12 @@ Public Class frmCustomerList
     End Sub
 
     ''' <summary>
-    ''' Returns True after a confirmed delete pass, even when every checked row was kept. It returns
-    ''' False on "No" or on an error.
+    ''' Returns True after a confirmed delete pass, even when every checked row was kept, and after
+    ''' an error, which is shown, as rows flagged before it stay flagged. It returns False on "No".
     ''' </summary>
     Private Function DeleteRecord()
+        Dim cn As OleDbConnection = Nothing
         Try
-            ' If no item has focus this throws, the catch returns False, and nothing is deleted or
-            ' refreshed.
-            Dim intIndex As Integer = lvwList.FocusedItem.Index
             Dim intCustomerID As Integer
 
             Dim result As DialogResult
@@ -469,21 +484,19 @@ Public Class frmCustomerList
                 result = ShowYesNo("Kamu Pasti Nak Memadam Pelanggan?", "Memadam Pelanggan")
             End If
 
-            ' Rows flagged before an exception stay flagged. The catch then returns False, so the
-            ' list is not reloaded to show it.
             If result = Windows.Forms.DialogResult.Yes Then
-                Dim cn As OleDbConnection = GetConnection()
+                cn = GetConnection()
                 Dim i As Integer
 
                 ' Deletion acts on the checked rows, not the selected one. The loop assumes list
                 ' item i was built from dv row i, which holds only while the list is filled
-                ' straight from dv.
-                For i = 0 To dv.Count - 1
+                ' straight from dv; a fill stopped early leaves fewer items than rows.
+                For i = 0 To lvwList.Items.Count - 1
                     If lvwList.Items(i).Checked Then
                         intCustomerID = dv.Item(i).Item("CustomerID")
-                        ' Any PointTrans row blocks the delete, and so does an error in the count,
-                        ' so a customer with point history always stays. Checked rows that fail
-                        ' this are skipped without a message.
+                        ' Any PointTrans row blocks the delete, and so does an error in the count
+                        ' (shown), so a customer with point history always stays. Checked rows
+                        ' with history are skipped without a message.
                         If CanDelete(intCustomerID) Then
                             ' strSQL is shared, and CanDelete has just overwritten it with its
                             ' count query. That is why the UPDATE text must be built after
@@ -502,15 +515,18 @@ Public Class frmCustomerList
                 Return False
             End If
         Catch ex As Exception
-            Return False
+            If cn IsNot Nothing Then cn.Close()
+            ErrorLog.ShowError(Me.Name, "DeleteRecord", ex.Source, ex.Message)
+            Return True
         End Try
     End Function
 
     Private Function CanDelete(ByVal CustomerID As Integer)
         Dim iCount As Integer
+        Dim cn As OleDbConnection = Nothing
 
         Try
-            Dim cn As OleDbConnection = GetConnection
+            cn = GetConnection
             strSQL = "SELECT COUNT(*) AS CNT FROM PointTrans WHERE CustomerID = " & CustomerID
             iCount = 0
 
@@ -525,6 +541,8 @@ Public Class frmCustomerList
                 Return True
             End If
         Catch ex As Exception
+            If cn IsNot Nothing Then cn.Close()
+            ErrorLog.ShowError(Me.Name, "CanDelete", ex.Source, ex.Message)
             Return False
         End Try
     End Function
@@ -544,6 +562,7 @@ Public Class frmCustomerList
                 ShowMdiForm(frm)
             End If
         Catch ex As Exception
+            ErrorLog.ShowError(Me.Name, "btnPoint_Click", ex.Source, ex.Message)
         End Try
     End Sub
 
@@ -551,13 +570,14 @@ Public Class frmCustomerList
         PrintReport()
     End Sub
     Private Sub PrintReport()
+        Dim cn As OleDbConnection = Nothing
         Try
             Dim fReportViewer As New frmReportViewer
             Dim ds As New DataSet
             Cursor = Cursors.WaitCursor
             fReportViewer.WindowState = FormWindowState.Maximized
 
-            Dim cn As OleDbConnection = GetConnection
+            cn = GetConnection
 
             Dim strCustomerName As String = txtCustomerName.Text.Trim
             ' Point is the sum of collected points minus the sum of used points, so 120 collected
@@ -590,6 +610,8 @@ Public Class frmCustomerList
 
             Cursor = Cursors.Default
         Catch ex As Exception
+            Cursor = Cursors.Default
+            If cn IsNot Nothing Then cn.Close()
             ErrorLog.ShowError(Me.Name, "PrintReport", ex.Source, ex.Message)
         End Try
     End Sub

@@ -154,8 +154,8 @@ Public Class frmMain
         End Try
     End Sub
     Private Sub LoadUpdateBirthday()
+        Dim conn As OleDb.OleDbConnection = Nothing
         Try
-            Dim conn As OleDb.OleDbConnection
             conn = GetConnection()
             ' Greeting goes back to 0 for every customer whose birthday has already passed, built
             ' from a month/day string with no year. Example: today is 10 June and the birthday is
@@ -166,12 +166,13 @@ Public Class frmMain
             cmd.Dispose()
             conn.Close()
         Catch ex As Exception
-
+            If conn IsNot Nothing Then conn.Close()
+            ErrorLog.ShowError(Me.Name, "LoadUpdateBirthday", ex.Source, ex.Message)
         End Try
     End Sub
     Private Sub mnuChinese_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuChinese.Click
-        mnuEnglish.Checked = True
-        mnuChinese.Checked = False
+        mnuEnglish.Checked = False
+        mnuChinese.Checked = True
         ' On success LoadSetting re-sets both menu checks from the stored value.
         If SaveSetting(1) Then
             LoadSetting()
@@ -196,17 +197,20 @@ Public Class frmMain
         Try
             Dim conn As New OleDb.OleDbConnection
             conn = GetConnection()
-            ' Afterwards Setting holds a single row. Only LanguageChose is given, so its other
-            ' columns get whatever the table supplies for an omitted column.
-            strSQL = "DELETE FROM Setting "
+            ' Only LanguageChose changes, so the other settings are kept. With no settings row
+            ' yet, one is added, and its other columns get the table's defaults.
+            strSQL = "UPDATE Setting SET LanguageChose = ?"
             Dim cmd As New OleDb.OleDbCommand(strSQL, conn)
-            cmd.ExecuteNonQuery()
+            cmd.Parameters.AddWithValue("@LanguageChose", chose)
+            Dim updated As Integer = cmd.ExecuteNonQuery()
             cmd.Dispose()
 
-            strSQL = "INSERT INTO Setting(LanguageChose) VALUES (" & chose & ")"
-            cmd = New OleDb.OleDbCommand(strSQL, conn)
-            cmd.ExecuteNonQuery()
-            cmd.Dispose()
+            If updated = 0 Then
+                strSQL = "INSERT INTO Setting(LanguageChose) VALUES (" & chose & ")"
+                cmd = New OleDb.OleDbCommand(strSQL, conn)
+                cmd.ExecuteNonQuery()
+                cmd.Dispose()
+            End If
             conn.Close()
 
             Return True

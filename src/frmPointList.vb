@@ -357,7 +357,7 @@ Public Class frmPointList
 
     ''' <summary>
     ''' Opens the editor for the focused row as a modal dialog. Any failure, including having no
-    ''' focused row, ends without a message.
+    ''' focused row, is shown.
     ''' </summary>
     Private Sub OpenRecord()
         Dim intRecordPos As Integer
@@ -384,7 +384,7 @@ Public Class frmPointList
             frmNew.ShowDialog()
 
         Catch ex As Exception
-
+            ShowError(Me.Name, "OpenRecord", ex.Source, ex.Message)
         End Try
 
 
@@ -398,6 +398,8 @@ Public Class frmPointList
         If lvwList.CheckedItems.Count = 0 Then
             If LC = 0 Then
                 ShowWarning("Please Select Record To Delete", "Delete Record")
+            ElseIf LC = 2 Then
+                ShowWarning("Sila Pilih Rekod Untuk Dipadam", "Memadam Rekod")
             Else
                 ShowWarning("请选择记录给删除", "删除记录")
             End If
@@ -413,21 +415,17 @@ Public Class frmPointList
     ''' <summary>
     ''' Deletes every checked row, not just the focused one, using each checked item's position as
     ''' the index into dv. Each ID gets two separate deletes with no transaction. If a later row
-    ''' fails, the earlier deletes stay done and the result is False, so the list is not refreshed.
+    ''' fails, the earlier deletes stay done, the error is shown and the result is True, so the
+    ''' list is refreshed.
     ''' </summary>
     Private Function DeleteRecord()
         Dim rst As DialogResult
         Dim intRecordPos As Integer
-        Dim cnPoint As OleDb.OleDbConnection
+        Dim cnPoint As OleDb.OleDbConnection = Nothing
         Dim cmd As OleDb.OleDbCommand
         Dim intPointTransID As Integer
 
         Try
-            ' If no row has focus this throws and the function returns False without deleting
-            ' anything, even when rows are checked. The value read here is replaced by the loop
-            ' counter below.
-            intRecordPos = lvwList.FocusedItem.Index
-
             If LC = 0 Then
                 rst = ShowYesNo("Do You Want To Delete These Point Transaction?", "Delete Point Transaction")
             ElseIf LC = 1 Then
@@ -440,7 +438,7 @@ Public Class frmPointList
             ' not Yes, so nothing is deleted.
             If rst = Windows.Forms.DialogResult.Yes Then
                 cnPoint = GetConnection()
-                For intRecordPos = 0 To dv.Count - 1
+                For intRecordPos = 0 To lvwList.Items.Count - 1
                     If lvwList.Items(intRecordPos).Checked = True Then
                         intPointTransID = dv.Item(intRecordPos).Item("PointTransID")
 
@@ -461,7 +459,9 @@ Public Class frmPointList
                 Return False
             End If
         Catch ex As Exception
-            Return False
+            If cnPoint IsNot Nothing Then cnPoint.Close()
+            ShowError(Me.Name, "DeleteRecord", ex.Source, ex.Message)
+            Return True
         End Try
     End Function
 

@@ -131,8 +131,9 @@ Public Class frmPointMain
 
     End Function
     Private Function SearchCustomer()
+        Dim objConn As OleDb.OleDbConnection = Nothing
         Try
-            Dim objConn As OleDb.OleDbConnection = GetConnection()
+            objConn = GetConnection()
             strSQL = ("SELECT CustomerID FROM Customer WHERE IsDeleted = 0 AND CardID = ?")
             Dim objCmd As New OleDb.OleDbCommand(strSQL, objConn)
             objCmd.Parameters.AddWithValue("@CardID", txtCardID.Text.Trim)
@@ -150,6 +151,7 @@ Public Class frmPointMain
             objConn.Close()
             Return intCustomerID
         Catch ex As Exception
+            If objConn IsNot Nothing Then objConn.Close()
             ErrorLog.ShowError(Me.Name, "SearchCustomer", ex.Source, ex.Message)
             Return 0
         End Try

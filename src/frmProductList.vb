@@ -32,9 +32,10 @@ Public Class frmProductList
                 .Columns.Add("更新在", 150, HorizontalAlignment.Left)
             ElseIf LC = 2 Then
                 .Columns.Add("No", 50, HorizontalAlignment.Left)
-                .Columns.Add("Nama Perkhidmatan", 250, HorizontalAlignment.Left)
-                .Columns.Add("Tarikh Mendaftar", 80, HorizontalAlignment.Left)
-                .Columns.Add("Mata", 150, HorizontalAlignment.Left)
+                .Columns.Add("Nama Jenama", 150, HorizontalAlignment.Left)
+                .Columns.Add("Nama Produk", 250, HorizontalAlignment.Left)
+                .Columns.Add("Mata", 80, HorizontalAlignment.Left)
+                .Columns.Add("Ditambah Pada", 150, HorizontalAlignment.Left)
                 .Columns.Add("Diupdate Pada", 150, HorizontalAlignment.Left)
             End If
         End With
@@ -87,6 +88,7 @@ Public Class frmProductList
     End Sub
 
     Public Sub DisplayRecord()
+        Dim cn As OleDb.OleDbConnection = Nothing
         Try
             Dim strProduct As String = txtProductName.Text.Trim
             ' ProductID > 0 gives a WHERE clause that is always present, so the name filter can
@@ -98,7 +100,7 @@ Public Class frmProductList
             End If
             strSQL &= " ORDER BY BrandName,ProductName"
 
-            Dim cn As OleDb.OleDbConnection = GetConnection()
+            cn = GetConnection()
             Dim ds As DataSet = New DataSet()
             Dim da As OleDb.OleDbDataAdapter = New OleDb.OleDbDataAdapter(strSQL, cn)
             ' OLE DB matches "?" placeholders by position, so the name given here is ignored. The
@@ -152,6 +154,7 @@ Public Class frmProductList
             ' selected again.
             btnEdit.Enabled = False
         Catch ex As Exception
+            If cn IsNot Nothing Then cn.Close()
             ShowError(Me.Name, "DisplayRecord", ex.Source, ex.Message)
         End Try
     End Sub
@@ -184,7 +187,7 @@ Public Class frmProductList
             fProduct_New.StartPosition = FormStartPosition.CenterScreen
             fProduct_New.ShowDialog()
         Catch ex As Exception
-
+            ShowError(Me.Name, "OpenRecord", ex.Source, ex.Message)
         End Try
 
     End Sub
@@ -192,6 +195,8 @@ Public Class frmProductList
         If lvwList.CheckedItems.Count = 0 Then
             If LC = 0 Then
                 ShowWarning("Please Select Record To Delete", "Delete Record")
+            ElseIf LC = 2 Then
+                ShowWarning("Sila Pilih Rekod Untuk Dipadam", "Memadam Rekod")
             Else
                 ShowWarning("请选择记录给删除", "删除记录")
             End If
@@ -203,22 +208,23 @@ Public Class frmProductList
     End Sub
 
     Private Function DeleteRecord()
+        Dim cn As OleDb.OleDbConnection = Nothing
         Try
-            Dim iIndex As Integer = lvwList.FocusedItem.Index
+            Dim iIndex As Integer
             Dim DialogResult As DialogResult
             If LC = 0 Then
                 DialogResult = ShowYesNo("Do You Want To Delete These Products?", "Delete Products")
             ElseIf LC = 1 Then
                 DialogResult = ShowYesNo("您确定要删除这些货品?", "删除货品")
             ElseIf LC = 2 Then
-                DialogResult = ShowYesNo("Kamu Pasti Nak Memadam Perkhidmatan?", "Memadam Perkhidmatan")
+                DialogResult = ShowYesNo("Kamu Pasti Nak Memadam Produk?", "Memadam Produk")
             End If
 
             If DialogResult = Windows.Forms.DialogResult.Yes Then
-                Dim cn As OleDb.OleDbConnection = GetConnection()
+                cn = GetConnection()
                 ' Each checked product is deleted with its own command. If one delete throws, the
-                ' earlier ones remain, the method returns False and the list is not reloaded.
-                For iIndex = 0 To dv.Count - 1
+                ' earlier ones remain, the error is shown and the list is reloaded all the same.
+                For iIndex = 0 To lvwList.Items.Count - 1
                     ' Items and dv rows share the same index, so the checked item at position i is
                     ' dv row i.
                     If lvwList.Items(iIndex).Checked Then
@@ -235,7 +241,9 @@ Public Class frmProductList
                 Return False
             End If
         Catch ex As Exception
-            Return False
+            If cn IsNot Nothing Then cn.Close()
+            ShowError(Me.Name, "DeleteRecord", ex.Source, ex.Message)
+            Return True
         End Try
     End Function
 

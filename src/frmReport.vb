@@ -262,11 +262,12 @@ Public Class frmReport
     End Sub
 
     Private Sub PrintReport()
+        Dim cn As OleDbConnection = Nothing
         Try
             Dim objReport As New frmReportViewer
             Dim ds As New DataSet
             Me.Cursor = Cursors.WaitCursor
-            Dim cn As OleDbConnection = GetConnection()
+            cn = GetConnection()
 
             If rdoSMS.Checked = True Then ' SMS Report
 
@@ -466,6 +467,8 @@ Public Class frmReport
             Me.Cursor = Cursors.Default
 
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
+            If cn IsNot Nothing Then cn.Close()
             Call ErrorLog.ShowError(Me.Name, "PrintRecord", ex.Source, ex.Message)
         End Try
     End Sub

@@ -110,7 +110,8 @@ Public Class frmSMSList
             End If
 
             Dim strBranch As String = ""
-            If cboSentBy.Text.Trim <> String.Empty Then
+            ' "All", the list's first item, adds no sender filter.
+            If cboSentBy.Text.Trim <> String.Empty And cboSentBy.Text.Trim <> "All" Then
                 strSQL = strSQL & " AND SentBy = ? "
             End If
 
@@ -124,7 +125,7 @@ Public Class frmSMSList
             If cboSMSType.Text.Trim <> String.Empty Then
                 da.SelectCommand.Parameters.AddWithValue("@SMSType", cboSMSType.Text.Trim)
             End If
-            If cboSentBy.Text.Trim <> String.Empty Then
+            If cboSentBy.Text.Trim <> String.Empty And cboSentBy.Text.Trim <> "All" Then
                 da.SelectCommand.Parameters.AddWithValue("@SentBy", cboSentBy.Text.Trim)
             End If
             da.Fill(ds)

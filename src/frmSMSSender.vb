@@ -171,8 +171,9 @@ Public Class frmSMSSender
     ''' successful save.
     ''' </summary>
     Private Function UpdateRecord()
+        Dim conn As OleDbConnection = Nothing
         Try
-            Dim conn As OleDbConnection = GetConnection()
+            conn = GetConnection()
 
             Dim strSenderName As String = CStr(txtSenderName.Text.Trim)
 
@@ -199,6 +200,7 @@ Public Class frmSMSSender
 
             Return True
         Catch ex As Exception
+            If conn IsNot Nothing Then conn.Close()
             ErrorLog.ShowError(Me.Name, "UpdateRecord", ex.Source, ex.Message)
             Return False
         End Try
@@ -288,6 +290,7 @@ Public Class frmSMSSender
     End Sub
 
     Private Sub DeleteRecord()
+        Dim conn As OleDbConnection = Nothing
         Try
             Dim result As DialogResult
             If LC = 0 Then
@@ -304,7 +307,7 @@ Public Class frmSMSSender
                 intUserID = CInt(dv(intRow)("SMSSenderID"))
 
 
-                Dim conn As OleDbConnection = GetConnection()
+                conn = GetConnection()
 
                 'Delete record
                 strSQL = "DELETE FROM SMSSender WHERE SMSSenderID = " & intUserID
@@ -322,6 +325,7 @@ Public Class frmSMSSender
 
 
         Catch ex As Exception
+            If conn IsNot Nothing Then conn.Close()
             ErrorLog.ShowError(Me.Name, "DeleteRecord", ex.Source, ex.Message)
         End Try
     End Sub

@@ -87,6 +87,7 @@ Public Class frmServicesList
 
     Sub DisplayRecord()
         Dim strFilter As String
+        Dim conn As OleDbConnection = Nothing
 
         Try
             strFilter = txtServicesName.Text.Trim
@@ -101,7 +102,7 @@ Public Class frmServicesList
 
             strSQL += " ORDER BY ServicesName"
 
-            Dim conn As OleDbConnection = GetConnection()
+            conn = GetConnection()
             Dim dst As New DataSet
             Dim da As New OleDbDataAdapter(strSQL, conn)
             If strFilter <> String.Empty Then
@@ -150,6 +151,7 @@ Public Class frmServicesList
             ' it back on.
             btnEdit.Enabled = False
         Catch ex As Exception
+            If conn IsNot Nothing Then conn.Close()
             ErrorLog.ShowError(Me.Name, "DisplayRecord", ex.Source, ex.Message)
         End Try
     End Sub
@@ -167,7 +169,7 @@ Public Class frmServicesList
 
     Private Sub OpenRecord()
         Try
-            ' With no focused item, this throws and the empty Catch quietly opens nothing.
+            ' With no focused item, this throws and the Catch shows the error.
             Dim iIndex As Integer = lvwList.FocusedItem.Index
             Dim iServicesID As Integer = CInt(dv.Item(iIndex).Item("ServicesID"))
 
@@ -179,15 +181,17 @@ Public Class frmServicesList
             frmServices_New.StartPosition = FormStartPosition.CenterScreen
             frmServices_New.ShowDialog()
         Catch ex As Exception
-
+            ErrorLog.ShowError(Me.Name, "OpenRecord", ex.Source, ex.Message)
         End Try
     End Sub
 
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         If lvwList.CheckedItems.Count = 0 Then
-            ' Any LC other than 0 shows the Chinese warning.
+            ' LC 2 shows the Malay warning, and any other LC but 0 the Chinese one.
             If LC = 0 Then
                 ShowWarning("Please Select Record To Delete", "Delete Record")
+            ElseIf LC = 2 Then
+                ShowWarning("Sila Pilih Rekod Untuk Dipadam", "Memadam Rekod")
             Else
                 ShowWarning("请选择记录给删除", "删除记录")
             End If
@@ -199,13 +203,11 @@ Public Class frmServicesList
     End Sub
 
     Private Function DeleteRecord()
-        Dim iIndex As Integer
         Dim iServicesID As Integer
         Dim dr As DialogResult
+        Dim conn As OleDbConnection = Nothing
 
         Try
-            iIndex = lvwList.FocusedItem.Index
-
             If LC = 0 Then
                 dr = ShowYesNo("Do You Want To Delete These Services?", "Delete Services")
             ElseIf LC = 1 Then
@@ -217,12 +219,12 @@ Public Class frmServicesList
             ' If the user declines, nothing is deleted, but True is still returned, so the list is
             ' reloaded.
             If dr = DialogResult.Yes Then
-                Dim conn As OleDbConnection = GetConnection()
+                conn = GetConnection()
                 Dim cmd As OleDbCommand
 
                 ' Each checked item is deleted by its position, not the focused item. One
                 ' confirmation covers all checked rows.
-                For i = 0 To dv.Count - 1
+                For i = 0 To lvwList.Items.Count - 1
                     If lvwList.Items(i).Checked = True Then
                         iServicesID = CInt(dv.Item(i).Item("ServicesID"))
 
@@ -238,9 +240,10 @@ Public Class frmServicesList
 
             Return True
         Catch ex As Exception
-            ' Any error, including no focused item, is swallowed here without a message, and the
-            ' list is not reloaded.
-            Return False
+            ' Rows deleted before the error stay deleted, so the list is reloaded all the same.
+            If conn IsNot Nothing Then conn.Close()
+            ErrorLog.ShowError(Me.Name, "DeleteRecord", ex.Source, ex.Message)
+            Return True
         End Try
     End Function
 

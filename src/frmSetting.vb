@@ -135,15 +135,16 @@ Public Class frmSetting
 
 #Region "Update Record"
   Private Function UpdateRecord()
+    Dim oConn As OleDbConnection = Nothing
     Try
-      Dim oConn As OleDbConnection = GetConnection()
+      oConn = GetConnection()
       Dim iLC, iDR, iCopy As Integer
       Dim printerName As String
 
       ' Insert Record
       iLC = Me.cboLanguage.SelectedIndex
-      ' The text is converted to Integer here. Text that isn't a number throws, and the save then
-      ' returns False.
+      ' The text is converted to Integer here. Text that isn't a number throws, the error is shown
+      ' and the save returns False.
       iDR = Me.cboDayRemind.Text.Trim
       printerName = Me.cboPrinter.Text.Trim
       iCopy = 1
@@ -178,6 +179,8 @@ Public Class frmSetting
       NoOfCopy = iCopy
       Return True
     Catch ex As Exception
+      If oConn IsNot Nothing Then oConn.Close()
+      ErrorLog.ShowError(Me.Name, "UpdateRecord", ex.Source, ex.Message)
       Return False
     End Try
   End Function
@@ -192,6 +195,7 @@ Public Class frmSetting
         Else
           ShowWarning("请输入生日提醒天", "警告")
         End If
+        Return False
       End If
       Return True
     Catch ex As Exception

@@ -87,10 +87,11 @@ Public Class frmUserList
 
 #Region " Display Record "
     Public Sub DisplayRecord()
+        Dim cn As OleDb.OleDbConnection = Nothing
         Try
             strSQL = "SELECT * FROM Users ORDER BY Username "
 
-            Dim cn As OleDb.OleDbConnection = GetConnection()
+            cn = GetConnection()
             Dim ds As New DataSet
             Dim da As New OleDb.OleDbDataAdapter(strSQL, cn)
             da.Fill(ds)
@@ -140,6 +141,7 @@ Public Class frmUserList
             ' again.
             btnEdit.Enabled = False
         Catch ex As Exception
+            If cn IsNot Nothing Then cn.Close()
             ErrorLog.ShowError(Me.Name, "DisplayRecord", ex.Source, ex.Message)
         End Try
     End Sub
@@ -177,7 +179,7 @@ Public Class frmUserList
 #Region " Open Record "
     Private Sub OpenRecord()
         Try
-            ' With no focused item this throws and the empty Catch opens nothing.
+            ' With no focused item this throws and the Catch shows the error.
             Dim iIndex As Integer = lvwList.FocusedItem.Index()
             ' The row is found by list position, which only holds while items keep the order they
             ' were added in.
@@ -190,7 +192,7 @@ Public Class frmUserList
             fUser.StartPosition = FormStartPosition.CenterScreen
             fUser.ShowDialog()
         Catch ex As Exception
-
+            ErrorLog.ShowError(Me.Name, "OpenRecord", ex.Source, ex.Message)
         End Try
     End Sub
 #End Region
@@ -205,10 +207,8 @@ Public Class frmUserList
     Private Function DeleteRecord()
         Dim choice As DialogResult
         Dim index As Integer
+        Dim cn As OleDb.OleDbConnection = Nothing
         Try
-            ' With no focused item this throws, the Catch returns False, and nothing is asked or
-            ' deleted. The value is then overwritten by the loop below.
-            index = lvwList.FocusedItem.Index()
             ' If LC is not 0, 1 or 2, choice stays unset and nothing is deleted.
             If LC = 0 Then
                 choice = ShowYesNo("Do You Want To Delete These User?", "Delete User")
@@ -218,10 +218,10 @@ Public Class frmUserList
                 choice = ShowYesNo("Kamu Pasti Nak Memadam Pengguna?", "Memadam Pengguna")
             End If
             If choice = Windows.Forms.DialogResult.Yes Then
-                Dim cn As OleDb.OleDbConnection = GetConnection()
+                cn = GetConnection()
                 Dim lRecord As Integer
                 ' Deletion follows the ticked boxes, not the selection or focus.
-                For index = 0 To dv.Count - 1
+                For index = 0 To lvwList.Items.Count - 1
                     If lvwList.Items.Item(index).Checked = True Then
                         lRecord = dv.Item(index).Item("ID")
                         ' The user count is read again before every delete, so the last account
@@ -245,28 +245,34 @@ Public Class frmUserList
                 Return False
             End If
         Catch ex As Exception
-            ' Rows deleted before a failure stay deleted, but the list is not reloaded.
-            Return False
+            ' Rows deleted before a failure stay deleted, so the list is reloaded all the same.
+            If cn IsNot Nothing Then cn.Close()
+            ErrorLog.ShowError(Me.Name, "DeleteRecord", ex.Source, ex.Message)
+            Return True
         End Try
     End Function
 #End Region
 
     Private Function CanDelete()
+        Dim cn As OleDb.OleDbConnection = Nothing
         Try
-            Dim cn As OleDb.OleDbConnection = GetConnection()
+            cn = GetConnection()
             strSQL = "SELECT COUNT(*) AS CNT FROM Users"
             Dim i As Integer = 0
             Dim cmdCount As New OleDb.OleDbCommand(strSQL, cn)
             i = cmdCount.ExecuteScalar
             cmdCount.Dispose()
             cn.Close()
-            ' Only a count of exactly 1 blocks deletion. An error while counting also blocks it.
+            ' Only a count of exactly 1 blocks deletion. An error while counting, shown, also
+            ' blocks it.
             If i = 1 Then
                 Return False
             Else
                 Return True
             End If
         Catch ex As Exception
+            If cn IsNot Nothing Then cn.Close()
+            ErrorLog.ShowError(Me.Name, "CanDelete", ex.Source, ex.Message)
             Return False
         End Try
     End Function

@@ -25,11 +25,12 @@ Module modSMS
 
 
             If provider = 0 Then    'onewaysms.com.my
-                stringPost = "apiusername=" & usname & "&apipassword=" & upass _
-                                                     & "&mobileno=" & SendTo _
-                                                     & "&senderid=" & Senderid _
+                ' Each value is URL-encoded, so "&", "+", "#" or "%" in it reach the gateway as typed.
+                stringPost = "apiusername=" & System.Uri.EscapeDataString(usname) & "&apipassword=" & System.Uri.EscapeDataString(upass) _
+                                                     & "&mobileno=" & System.Uri.EscapeDataString(SendTo) _
+                                                     & "&senderid=" & System.Uri.EscapeDataString(Senderid) _
                                                      & "&languagetype=" & Lang _
-                                                     & "&message=" & msg & ""
+                                                     & "&message=" & System.Uri.EscapeDataString(msg) & ""
 
                 data = System.Text.Encoding.UTF8.GetByteCount(stringPost)
             End If
@@ -96,8 +97,8 @@ Module modSMS
 
             If provider = 0 Then
                 stringPost = "http://gateway.onewaysms.com.my:10001/bulkcredit.aspx?" & _
-                      "apiusername=" & usname & "&" & _
-                      "apipassword=" & upass & ""
+                      "apiusername=" & System.Uri.EscapeDataString(usname) & "&" & _
+                      "apipassword=" & System.Uri.EscapeDataString(upass) & ""
 
                 data = stringPost.Length
             End If

@@ -128,8 +128,8 @@ Module SmsGateway
     End Function
 
     ''' <summary>
-    ''' The query's fields, decoded. The program does not encode the message, and sends it last,
-    ''' so all that follows "message=" is the message, even an "&amp;" in it.
+    ''' The query's fields, decoded. The message comes last, so all that follows "message=" is
+    ''' taken as the message, even an "&amp;" left in it unencoded.
     ''' </summary>
     Function ParseQuery(ByVal query As String) As Dictionary(Of String, String)
         Dim q As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)

@@ -26,10 +26,11 @@ Public Class DataTests
     <Fact>
     Public Sub LanguageIsSavedAndKeptAtTheNextStart()
         FreshData()
+        Scalar("UPDATE Setting SET DayRemind = 7, PrinterName = 'Counter', NoOfCopy = 2")
         Dim main As frmMain = StartProgram()
         main.mnuChinese.PerformClick()
         main.Close()
-        Assert.Equal(1L, Scalar("SELECT LanguageChose FROM Setting"))
+        Assert.Equal("1,7,Counter,2", Scalar("SELECT group_concat(LanguageChose || ',' || DayRemind || ',' || PrinterName || ',' || NoOfCopy) FROM Setting"))
         Assert.Equal("顾客", main.btnCustomer.Text)
         main = StartProgram()
         Try
@@ -52,6 +53,30 @@ Public Class DataTests
         StartProgram().Close()
         If passed.Year = Today.Year Then Assert.Equal(0L, Scalar("SELECT Greeting FROM Customer WHERE CustomerID = 1"))
         Assert.Equal(1L, Scalar("SELECT Greeting FROM Customer WHERE CustomerID = 2"))
+    End Sub
+
+    <Fact>
+    Public Sub MalayListsPutTheirHeadersOverTheirColumns()
+        FreshData()
+        Scalar("UPDATE Setting SET LanguageChose = 2")
+        AddCustomer(1, "Ali", "2026-03-01", "C3", 5, 1, "Male", "I2", "M3")
+        Scalar("INSERT INTO Product (BrandName, ProductName, Point, CreatedOn, UpdatedOn) VALUES ('Acme', 'Soap', 2, '2026-01-01 10:00:00', '2026-01-01 10:00:00')")
+        Dim main As frmMain = StartProgram()
+        Try
+            main.btnCustomer.PerformClick()
+            main.btnProduct.PerformClick()
+            Dim customers As frmCustomerList = Child(Of frmCustomerList)(main)
+            Assert.Equal(7, customers.cboSortBy.Items.Count)
+            Assert.Equal(customers.lvwList.Items(0).SubItems.Count, customers.lvwList.Columns.Count)
+            Assert.Equal({"ID Kad", "C3"}, {customers.lvwList.Columns(3).Text, customers.lvwList.Items(0).SubItems(3).Text})
+            Assert.Equal({"No IC", "I2"}, {customers.lvwList.Columns(6).Text, customers.lvwList.Items(0).SubItems(6).Text})
+            Dim products As ListView = Child(Of frmProductList)(main).lvwList
+            Assert.Equal(products.Items(0).SubItems.Count, products.Columns.Count)
+            Assert.Equal({"Nama Jenama", "Acme"}, {products.Columns(1).Text, products.Items(0).SubItems(1).Text})
+            Assert.Equal({"Nama Produk", "Soap"}, {products.Columns(2).Text, products.Items(0).SubItems(2).Text})
+        Finally
+            main.Close()
+        End Try
     End Sub
 
     <Fact>
@@ -130,6 +155,9 @@ Public Class DataTests
             list.dtpDateTo.Value = New Date(2026, 6, 1)
             list.btnSearch.PerformClick()
             Assert.Equal({"1", "2"}, Column(list.lvwList, 4))
+            list.cboSentBy.SelectedIndex = 0
+            list.btnSearch.PerformClick()
+            Assert.Equal({"1", "2"}, Column(list.lvwList, 4))
         Finally
             main.Close()
         End Try
@@ -191,6 +219,19 @@ Public Class DataTests
                                      End Sub)
             main.btnSetting.PerformClick()
             Assert.Equal("English,7,Counter,2", shown)
+
+            Dim procedure As String = ""
+            Dim stayed As Boolean
+            WhenShown(Of frmSetting)(Sub(frm)
+                                         frm.cboNoOfCopy.Text = "two"
+                                         procedure = ExpectErrorNow(AddressOf frm.btnSave.PerformClick)
+                                         stayed = frm.Visible
+                                         frm.btnClose.PerformClick()
+                                     End Sub)
+            main.btnSetting.PerformClick()
+            Assert.Equal("UpdateRecord", procedure)
+            Assert.True(stayed)
+            Assert.Equal(2L, Scalar("SELECT NoOfCopy FROM Setting"))
         Finally
             main.Close()
         End Try

@@ -36,19 +36,35 @@ Public Module Harness
     ''' Runs action on the form of type T as soon as it is open, e.g. a dialog inside ShowDialog.
     ''' </summary>
     Public Sub WhenShown(Of T As Form)(ByVal action As Action(Of T))
+        WhenShown(Function(frm) TypeOf frm Is T, Sub(frm) action(DirectCast(frm, T)))
+    End Sub
+
+    Private Sub WhenShown(ByVal match As Func(Of Form, Boolean), ByVal action As Action(Of Form))
         Dim tmr As New Timer With {.Interval = 50}
         AddHandler tmr.Tick, Sub()
                                  For Each frm As Form In Application.OpenForms
-                                     If TypeOf frm Is T AndAlso frm.Visible Then
+                                     If match(frm) AndAlso frm.Visible Then
                                          tmr.Stop()
                                          tmr.Dispose()
-                                         action(DirectCast(frm, T))
+                                         action(frm)
                                          Exit For
                                      End If
                                  Next
                              End Sub
         tmr.Start()
     End Sub
+
+    ''' <summary>
+    ''' Runs action, which shows an error box (ErrorLog.ShowError), closes the box and gives back
+    ''' the procedure that Error.log names.
+    ''' </summary>
+    Public Function ExpectErrorNow(ByVal action As Action) As String
+        Dim logFile As String = IO.Path.Combine(Application.StartupPath, ErrorLog.ErrorLogFile)
+        File.Delete(logFile)
+        WhenShown(Function(frm) frm.GetType().Name = "MessageBoxForm", Sub(frm) frm.Close())
+        action()
+        Return File.ReadAllLines(logFile).First(Function(line) line.StartsWith("Procedure: ")).Substring(11)
+    End Function
 
     ''' <summary>Answers the next warning, giving back a holder of its text.</summary>
     Public Function ExpectWarning() As List(Of String)

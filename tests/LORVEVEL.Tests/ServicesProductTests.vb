@@ -115,6 +115,41 @@ Public Class ServicesProductTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Ticks the first two rows, with no row in focus, and deletes them; the second cannot go
+    ''' (a trigger refuses it). Gives back the procedure of the error shown.
+    ''' </summary>
+    Private Function DeleteTickedWithOneRefused(ByVal lvw As ListView, ByVal button As Button) As String
+        lvw.Items(0).Checked = True
+        lvw.Items(1).Checked = True
+        WhenShown(Of frmYesNo)(Sub(f) f.btnYes.PerformClick())
+        Return ExpectErrorNow(AddressOf button.PerformClick)
+    End Function
+
+    <Fact>
+    Public Sub DeleteGoesByTheTicksAndShowsARefusedRow()
+        FreshData()
+        For Each table In {"Services (ServicesName", "Product (ProductName"}
+            Scalar("INSERT INTO " & table & ", Point, CreatedOn, UpdatedOn) VALUES ('A Gone', 1, '2026-01-01', '2026-01-01'), ('B Kept', 1, '2026-01-01', '2026-01-01'), ('C Other', 1, '2026-01-01', '2026-01-01')")
+        Next
+        Scalar("CREATE TRIGGER KeepServices BEFORE DELETE ON Services WHEN old.ServicesName = 'B Kept' BEGIN SELECT RAISE(ABORT, 'in use'); END")
+        Scalar("CREATE TRIGGER KeepProduct BEFORE DELETE ON Product WHEN old.ProductName = 'B Kept' BEGIN SELECT RAISE(ABORT, 'in use'); END")
+        Dim main As frmMain = StartProgram()
+        Try
+            main.btnServices.PerformClick()
+            main.btnProduct.PerformClick()
+            Pump()
+            Dim services As frmServicesList = Child(Of frmServicesList)(main)
+            Dim products As frmProductList = Child(Of frmProductList)(main)
+            Assert.Equal("DeleteRecord", DeleteTickedWithOneRefused(services.lvwList, services.btnDelete))
+            Assert.Equal({"B Kept", "C Other"}, Column(services.lvwList, 1))
+            Assert.Equal("DeleteRecord", DeleteTickedWithOneRefused(products.lvwList, products.btnDelete))
+            Assert.Equal({"B Kept", "C Other"}, Column(products.lvwList, 2))
+        Finally
+            main.Close()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub EditorsRefuseAnEmptyNameAndNonNumericPoints()
         FreshData()

@@ -188,9 +188,10 @@ Public Class SmsTests
             frm.lvwSendTo.Items(0).Checked = True
             frm.lvwSendTo.Items(1).Checked = True
             Assert.Equal({"Please Key In Message"}, ExpectWarningNow(Sub() frm.btnSend.PerformClick()))
-            frm.txtMessage.Text = "Hello"
+            frm.txtMessage.Text = "Cut & wash #1 + 50% off"
             Send(frm)
             Assert.Equal("1 0121111111 1 SUCCESS|2 0122222222 -600 INSUFFICIENT CREDIT", Details())
+            Assert.Equal("Cut & wash #1 + 50% off", File.ReadAllLines(Gateway.LogFile).Single().Split(ControlChars.Tab)(5))
 
             SetAccount("shop", "wrong")
             list.btnNew.PerformClick()
