@@ -537,6 +537,7 @@ Public Class frmPointList
         Dim LineSpace As Integer
         Const FontName As String = "Courier New"
         Const FontSize As Integer = 8
+        Dim fntBold As New Font(FontName, FontSize, FontStyle.Bold)
         Dim tmpCustomerID As Integer
         Dim intPointStatus As Integer
         Dim strDate, strRemark As String
@@ -598,24 +599,24 @@ Public Class frmPointList
                 If tmpCustomerID <> ListDataReader.Item("CustomerID") Then
                     ' Drawing an empty string just moves Y down, leaving a blank line above each
                     ' customer block.
-                    args.Graphics.DrawString("", New Font(FontName, FontSize, FontStyle.Bold), Brushes.Black, X, Y)
+                    args.Graphics.DrawString("", fntBold, Brushes.Black, X, Y)
                     Y = Y + LineSpace
 
-                    args.Graphics.DrawString("Name : " & ListDataReader.Item("CustomerName"), New Font(FontName, FontSize, FontStyle.Bold), Brushes.Black, X, Y)
+                    args.Graphics.DrawString("Name : " & ListDataReader.Item("CustomerName"), fntBold, Brushes.Black, X, Y)
                     Y = Y + LineSpace
 
-                    args.Graphics.DrawString("Mobile Phone : " & ListDataReader.Item("MobilePhone"), New Font(FontName, FontSize, FontStyle.Bold), Brushes.Black, X, Y)
+                    args.Graphics.DrawString("Mobile Phone : " & ListDataReader.Item("MobilePhone"), fntBold, Brushes.Black, X, Y)
                     Y = Y + LineSpace
 
-                    args.Graphics.DrawString("---------------------------------------", New Font(FontName, FontSize, FontStyle.Bold), Brushes.Black, X, Y)
+                    args.Graphics.DrawString("---------------------------------------", fntBold, Brushes.Black, X, Y)
                     ' The rule and heading lines advance only 8 units instead of LineSpace, so
                     ' they sit close together.
                     Y = Y + 8
 
-                    args.Graphics.DrawString("Date        Remarks               Point", New Font(FontName, FontSize, FontStyle.Bold), Brushes.Black, X, Y)
+                    args.Graphics.DrawString("Date        Remarks               Point", fntBold, Brushes.Black, X, Y)
                     Y = Y + 8
 
-                    args.Graphics.DrawString("---------------------------------------", New Font(FontName, FontSize, FontStyle.Bold), Brushes.Black, X, Y)
+                    args.Graphics.DrawString("---------------------------------------", fntBold, Brushes.Black, X, Y)
                     Y = Y + LineSpace
 
                     strDate = DisplayDate(ListDataReader.Item("PointDate"))
@@ -630,12 +631,12 @@ Public Class frmPointList
                         ' "Haircut" and 12 points give "Haircut" plus 16 spaces, then "   12".
                         ' Values longer than 5 characters keep only their last 5, so 123456 prints
                         ' as "23456".
-                        args.Graphics.DrawString(strDate & Strings.Left(strRemark & Space(23), 23) & Strings.Right(Space(5) & decPointTotal, 5), New Font(FontName, FontSize, FontStyle.Bold), Brushes.Black, X, Y)
+                        args.Graphics.DrawString(strDate & Strings.Left(strRemark & Space(23), 23) & Strings.Right(Space(5) & decPointTotal, 5), fntBold, Brushes.Black, X, Y)
                         Y = Y + LineSpace
                     Else
                         ' Redeem rows print PointRedeem as a negative number, e.g. 30 prints as "
                         ' -30". Collect rows print PointTotal instead.
-                        args.Graphics.DrawString(strDate & Strings.Left(strRemark & Space(23), 23) & Strings.Right(Space(5) & decPointRedeen * -1, 5), New Font(FontName, FontSize, FontStyle.Bold), Brushes.Black, X, Y)
+                        args.Graphics.DrawString(strDate & Strings.Left(strRemark & Space(23), 23) & Strings.Right(Space(5) & decPointRedeen * -1, 5), fntBold, Brushes.Black, X, Y)
                         Y = Y + LineSpace
                     End If
 
@@ -648,10 +649,10 @@ Public Class frmPointList
                     blnPCollect = ProcessNull.GetBoolean(ListDataReader.Item("PCollect"))
 
                     If blnPCollect Then
-                        args.Graphics.DrawString(strDate & Strings.Left(strRemark & Space(23), 23) & Strings.Right(Space(5) & decTlorveVelTotal, 5), New Font(FontName, FontSize, FontStyle.Bold), Brushes.Black, X, Y)
+                        args.Graphics.DrawString(strDate & Strings.Left(strRemark & Space(23), 23) & Strings.Right(Space(5) & decTlorveVelTotal, 5), fntBold, Brushes.Black, X, Y)
                         Y = Y + LineSpace
                     Else
-                        args.Graphics.DrawString(strDate & Strings.Left(strRemark & Space(23), 23) & Strings.Right(Space(5) & decTlorveVelRedeen * -1, 5), New Font(FontName, FontSize, FontStyle.Bold), Brushes.Black, X, Y)
+                        args.Graphics.DrawString(strDate & Strings.Left(strRemark & Space(23), 23) & Strings.Right(Space(5) & decTlorveVelRedeen * -1, 5), fntBold, Brushes.Black, X, Y)
                         Y = Y + LineSpace
                     End If
                 End If
@@ -666,5 +667,6 @@ Public Class frmPointList
         Catch ex As Exception
             ShowError(Me.Name, "PrintPointDetails", ex.Source, ex.Message)
         End Try
+        fntBold.Dispose()
     End Sub
 End Class

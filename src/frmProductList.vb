@@ -165,6 +165,7 @@ Public Class frmProductList
         fProduct_New.LoadBrand()
         fProduct_New.StartPosition = FormStartPosition.CenterScreen
         fProduct_New.ShowDialog()
+        fProduct_New.Dispose()
 
     End Sub
 
@@ -186,6 +187,7 @@ Public Class frmProductList
             fProduct_New.DisplayDetails()
             fProduct_New.StartPosition = FormStartPosition.CenterScreen
             fProduct_New.ShowDialog()
+            fProduct_New.Dispose()
         Catch ex As Exception
             ShowError(Me.Name, "OpenRecord", ex.Source, ex.Message)
         End Try

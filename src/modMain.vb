@@ -61,6 +61,7 @@ Module modMain
         myMessage.StartPosition = FormStartPosition.CenterScreen
 
         myMessage.ShowDialog()
+        myMessage.Dispose()
 
     End Sub
 
@@ -76,6 +77,7 @@ Module modMain
         myMessage.StartPosition = FormStartPosition.CenterScreen
 
         myMessage.ShowDialog()
+        myMessage.Dispose()
 
     End Sub
     '************************************************
@@ -98,6 +100,7 @@ Module modMain
         myCon.StartPosition = FormStartPosition.CenterScreen
 
         myCon.ShowDialog()
+        myCon.Dispose()
 
         Return blnYesNo.blnYesNo
 
@@ -116,6 +119,7 @@ Module modMain
         myCon.StartPosition = FormStartPosition.CenterScreen
 
         myCon.ShowDialog()
+        myCon.Dispose()
 
         Return blnYesNo.blnYesNo
 
