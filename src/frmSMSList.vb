@@ -95,21 +95,18 @@ Public Class frmSMSList
 
             ' The range covers whole days: From 1 Mar and To 3 Mar match 1 Mar 00:00:00 through 3
             ' Mar 23:59:59. If From is after To, BETWEEN matches nothing.
-            Dim strSTD As String = FormatSQLDateTime(dtpDateFrom.Value, "00:00:00")
-            Dim strSTD1 As String = FormatSQLDateTime(dtpDateTo.Value, "23:59:59")
+            Dim strFromDate As String = FormatSQLDateTime(dtpDateFrom.Value, "00:00:00")
+            Dim strToDate As String = FormatSQLDateTime(dtpDateTo.Value, "23:59:59")
 
-            strSQL = ""
             ' Per-batch subquery, so a batch with no SMSDetails rows still appears, with a count
             ' of 0. Dates go in as # literals; only the template and sender filters are
             ' parameters.
-            strSQL = "SELECT SMSList.*, (SELECT COUNT(*) FROM SMSDetails WHERE SMSDetails.SMSListID = SMSList.SMSListID) AS CNT FROM SMSList WHERE SMSDate BETWEEN #" & strSTD & "# AND #" & strSTD1 & "# "
+            strSQL = "SELECT SMSList.*, (SELECT COUNT(*) FROM SMSDetails WHERE SMSDetails.SMSListID = SMSList.SMSListID) AS CNT FROM SMSList WHERE SMSDate BETWEEN #" & strFromDate & "# AND #" & strToDate & "# "
 
-            Dim strLocID As String = ""
             If cboSMSType.Text.Trim <> String.Empty Then
                 strSQL = strSQL & " AND SMSType = ? "
             End If
 
-            Dim strBranch As String = ""
             ' "All", the list's first item, adds no sender filter.
             If cboSentBy.Text.Trim <> String.Empty And cboSentBy.Text.Trim <> "All" Then
                 strSQL = strSQL & " AND SentBy = ? "
@@ -138,23 +135,23 @@ Public Class frmSMSList
 
             lvwList.Items.Clear()
             If dv.Count > 0 Then
-                Dim xi, ix As Integer
-                For xi = 0 To dv.Count - 1
+                Dim i As Integer
+                For i = 0 To dv.Count - 1
                     Dim oItem As New ListViewItem
-                    oItem.Text = (xi + 1).ToString
+                    oItem.Text = (i + 1).ToString
                     Dim subitem As New ListViewItem.ListViewSubItem
-                    subitem.Text = DisplayDate(dv(xi).Row("SMSDate"))
+                    subitem.Text = DisplayDate(dv(i).Row("SMSDate"))
                     oItem.SubItems.Add(subitem)
                     subitem = New ListViewItem.ListViewSubItem
-                    subitem.Text = dv(xi).Row("SentBy")
+                    subitem.Text = dv(i).Row("SentBy")
                     oItem.SubItems.Add(subitem)
                     subitem = New ListViewItem.ListViewSubItem
-                    subitem.Text = DisplayDateTime(dv(xi).Row("SentOn"))
+                    subitem.Text = DisplayDateTime(dv(i).Row("SentOn"))
                     oItem.SubItems.Add(subitem)
                     subitem = New ListViewItem.ListViewSubItem
                     ' "Cnt" finds the CNT alias because DataTable column lookup falls back to
                     ' case-insensitive matching.
-                    subitem.Text = dv(xi).Row("Cnt")
+                    subitem.Text = dv(i).Row("Cnt")
                     oItem.SubItems.Add(subitem)
                     lvwList.Items.Add(oItem)
                 Next
@@ -237,20 +234,20 @@ Public Class frmSMSList
         Try
             Try
                 If IsMdiChildExist(Me, "frmSMSSent") Then Exit Sub
-                Dim xi, intSMSListID As Integer
+                Dim intIndex, intSMSListID As Integer
                 ' FocusedItem is Nothing when no row has focus; the error then goes through the
                 ' inner handler.
-                xi = lvwList.FocusedItem.Index
+                intIndex = lvwList.FocusedItem.Index
                 ' The list index doubles as the dv row index; the No. column is only a display
                 ' counter, not SMSListID.
-                intSMSListID = CInt(dv(xi)("SMSListID"))
+                intSMSListID = CInt(dv(intIndex)("SMSListID"))
 
-                Dim frmSMSSend As New frmSMSSent
-                frmSMSSend.LoadLanguageType()
-                frmSMSSend.LoadSMSSender()
-                frmSMSSend.LoadSMSTemplate()
-                frmSMSSend.SMSListID = intSMSListID
-                ShowMdiForm(frmSMSSend)
+                Dim frmSMSSent As New frmSMSSent
+                frmSMSSent.LoadLanguageType()
+                frmSMSSent.LoadSMSSender()
+                frmSMSSent.LoadSMSTemplate()
+                frmSMSSent.SMSListID = intSMSListID
+                ShowMdiForm(frmSMSSent)
             Catch ex As Exception
                 ErrorLog.ShowError(Me.Name, "frmSMSSent", ex.Source, ex.Message)
             End Try
