@@ -13,15 +13,10 @@ Module modSMS
                             ByVal upass As String, ByVal SendTo As String, _
                             ByVal msg As String, ByVal Senderid As String, _
                             ByVal Lang As Integer, ByVal provider As Integer) As String
-        Dim result As String
-
         Try
 
-            Dim mesg As Long
             Dim stringPost As String = ""
             Dim data As Integer = 0
-            Dim URI As String = ""
-            Dim Status As String = ""
 
 
             If provider = 0 Then    'onewaysms.com.my
@@ -65,10 +60,8 @@ Module modSMS
             '****************************************************************
 
             Dim strResponse As String
-            Dim outputHTML As String = ""
 
             strResponse = streamIn.ReadToEnd()
-            mesg = 0
 
             '****************************************************************
             ' Close response stream
@@ -77,8 +70,7 @@ Module modSMS
             streamIn.Close()
             response.Close()
 
-            result = strResponse
-            Return result
+            Return strResponse
 
         Catch ex As Exception
             Return ""
@@ -87,8 +79,6 @@ Module modSMS
     End Function
 
     Public Function CheckBalance(ByVal domain As String, ByVal usname As String, ByVal upass As String, ByVal provider As Integer) As Decimal
-        Dim result As Decimal
-
         Try
 
             Dim stringPost As String = ""
@@ -136,9 +126,7 @@ Module modSMS
             streamIn.Close()
             response.Close()
 
-            result = output
-
-            Return result
+            Return output
 
         Catch ex As Exception
             ErrorLog.ShowError("modSMS", "CheckBalance", ex.Source, ex.Message)
@@ -148,8 +136,6 @@ Module modSMS
     End Function
 
     Public Function CheckStatus(ByVal mtID As String, ByVal provider As Integer) As String
-        Dim result As String
-
         Try
 
             Dim resStatus As String = ""        'response Status
@@ -193,8 +179,7 @@ Module modSMS
             streamIn.Close()
             response.Close()
 
-            result = Status
-            Return result
+            Return Status
 
         Catch ex As Exception
             ErrorLog.ShowError("modSMS", "CheckStatus", ex.Source, ex.Message)
