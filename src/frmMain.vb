@@ -38,12 +38,7 @@ Public Class frmMain
             DisableMenu()
             btnConnect_Click(sender, e)
 
-            Dim getFilePath As String = ""
-            Dim getFileName As String = ""
-
-            getFileName = "data.accdb"
-            getFilePath = Application.StartupPath
-            getFilePath = getFilePath & "\" & getFileName & ""
+            Dim getFilePath As String = Application.StartupPath & "\data.accdb"
             ' This shows the data file path and size. tmrStatus refreshes it every 5000 ms.
             lblStatus.Text = getFilePath & "(" & ConvertSize(GetFileSize(getFilePath)) & ")"
         Else
@@ -63,12 +58,7 @@ Public Class frmMain
                 LoadUpdateBirthday()
                 DisableMenu()
                 btnConnect_Click(sender, e)
-                Dim getFilePath As String = ""
-                Dim getFileName As String = ""
-
-                getFileName = "data.accdb"
-                getFilePath = Application.StartupPath
-                getFilePath = getFilePath & "\" & getFileName & ""
+                Dim getFilePath As String = Application.StartupPath & "\data.accdb"
                 lblStatus.Text = getFilePath & "(" & ConvertSize(GetFileSize(getFilePath)) & ")"
             Else
                 Application.Exit()
@@ -195,8 +185,7 @@ Public Class frmMain
     ''' </summary>
     Private Function SaveSetting(ByVal chose As Integer)
         Try
-            Dim conn As New OleDb.OleDbConnection
-            conn = GetConnection()
+            Dim conn As OleDb.OleDbConnection = GetConnection()
             ' Only LanguageChose changes, so the other settings are kept. With no settings row
             ' yet, one is added, and its other columns get the table's defaults.
             strSQL = "UPDATE Setting SET LanguageChose = ?"
@@ -331,12 +320,7 @@ Public Class frmMain
     ''' The path and size are recomputed on each tick so the label follows the file size.
     ''' </summary>
     Private Sub tmrStatus_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrStatus.Tick
-        Dim getFilePath As String = ""
-        Dim getFileName As String = ""
-
-        getFileName = "data.accdb"
-        getFilePath = Application.StartupPath
-        getFilePath = getFilePath & "\" & getFileName & ""
+        Dim getFilePath As String = Application.StartupPath & "\data.accdb"
         lblStatus.Text = getFilePath & "(" & ConvertSize(GetFileSize(getFilePath)) & ")"
     End Sub
 
