@@ -149,7 +149,7 @@ Public Class frmCustomerPoint
                      "FROM PointTrans INNER JOIN PointTransDetails ON PointTrans.PointTransID = PointTransDetails.PointTransID " & _
                      "WHERE CustomerID = " & CustomerID & " AND blnVoid = 0 "
 
-            Dim PointCollect, PointAddRedeem, PointTotalRedeem As Decimal
+            Dim PointCollect, CurrentPoint, PointTotalRedeem As Decimal
             Dim ServicePoints, ProductPoints As Decimal
             Dim cmd As New OleDbCommand(strSQL, conn)
             Dim dr As OleDbDataReader
@@ -159,7 +159,7 @@ Public Class frmCustomerPoint
             ProductPoints = 0
             PointCollect = 0
             PointTotalRedeem = 0
-            PointAddRedeem = 0
+            CurrentPoint = 0
 
             Do While dr.Read
                 If ProcessNull.GetBoolean(dr("PCollect")) Then
@@ -186,8 +186,8 @@ Public Class frmCustomerPoint
             ' For example, collecting 100 service and 50 product points and then redeeming 30
             ' service points gives collected 150, redeemed 30, current 120, service 70 and product
             ' 50. Service plus product always equals the current figure.
-            PointAddRedeem = PointCollect - PointTotalRedeem
-            Me.txtCurPoint.Text = PointAddRedeem.ToString
+            CurrentPoint = PointCollect - PointTotalRedeem
+            Me.txtCurPoint.Text = CurrentPoint.ToString
             Me.lblPointCollected.Text = PointCollect.ToString
             Me.lblPointRedeem.Text = PointTotalRedeem.ToString
             Me.lblServicesPoint.Text = ServicePoints.ToString
@@ -216,24 +216,24 @@ Public Class frmCustomerPoint
             Dim ListItem As ListViewItem
             Dim SubListItem As ListViewItem.ListViewSubItem
             Dim i As Integer
-            Dim gStatus As String
+            Dim strPointStatus As String
 
 
             Dim conn As OleDbConnection
             conn = GetConnection()
 
-            Dim dTbl As DataSet = New DataSet
-            Dim dView As DataView = New DataView
+            Dim ds As DataSet = New DataSet
+            Dim dView As DataView
             Dim da As New OleDb.OleDbDataAdapter(strSQL, conn)
 
             'Fill the DataSet via the DataAdapter
-            da.Fill(dTbl)
+            da.Fill(ds)
 
             ' Create the View and reference the table
-            dView = dTbl.Tables(0).DefaultView
+            dView = ds.Tables(0).DefaultView
             ' Disposing the DataSet does not drop its tables, so dView can still read the rows
             ' below.
-            dTbl.Dispose()
+            ds.Dispose()
             da.Dispose()
 
             conn.Close()
@@ -256,12 +256,12 @@ Public Class frmCustomerPoint
                     SubListItem.Text = DisplayDate(CDate(dView.Item(i).Row("PointDate")))
                     ListItem.SubItems.Add(SubListItem)
 
-                    gStatus = "Collect Point"
+                    strPointStatus = "Collect Point"
                     If ProcessNull.GetBoolean(dView.Item(i).Row("PCollect")) = False Then
-                        gStatus = "Redeem Point"
+                        strPointStatus = "Redeem Point"
                     End If
                     SubListItem = New ListViewItem.ListViewSubItem
-                    SubListItem.Text = gStatus
+                    SubListItem.Text = strPointStatus
                     ListItem.SubItems.Add(SubListItem)
 
                     SubListItem = New ListViewItem.ListViewSubItem
@@ -298,7 +298,7 @@ Public Class frmCustomerPoint
 
             'this is redeem 
 
-            Dim dView2 As DataView = New DataView
+            Dim dView2 As DataView
 
             strSQL = "SELECT PointTrans.*, Customer.CustomerName " & _
                      "FROM PointTrans INNER JOIN Customer ON PointTrans.CustomerID = Customer.CustomerID " & _
@@ -306,17 +306,17 @@ Public Class frmCustomerPoint
                      " AND Customer.IsDeleted = 0  AND PCollect = False  AND blnVoid = 0 " & _
                      "ORDER BY PointDate"
 
-            dTbl = New DataSet
+            ds = New DataSet
             ' conn is already closed at this point. Fill opens it itself and closes it again when
             ' done.
             da = New OleDb.OleDbDataAdapter(strSQL, conn)
 
             'Fill the DataSet via the DataAdapter
-            da.Fill(dTbl)
+            da.Fill(ds)
 
             ' Create the View and reference the table
-            dView2 = dTbl.Tables(0).DefaultView
-            dTbl.Dispose()
+            dView2 = ds.Tables(0).DefaultView
+            ds.Dispose()
             da.Dispose()
 
             conn.Close()
@@ -337,12 +337,12 @@ Public Class frmCustomerPoint
                     SubListItem.Text = DisplayDate(CDate(dView2.Item(i).Row("PointDate")))
                     ListItem.SubItems.Add(SubListItem)
 
-                    gStatus = "Collect Point"
+                    strPointStatus = "Collect Point"
                     If ProcessNull.GetBoolean(dView2.Item(i).Row("PCollect")) = False Then
-                        gStatus = "Redeem Point"
+                        strPointStatus = "Redeem Point"
                     End If
                     SubListItem = New ListViewItem.ListViewSubItem
-                    SubListItem.Text = gStatus
+                    SubListItem.Text = strPointStatus
                     ListItem.SubItems.Add(SubListItem)
 
                     SubListItem = New ListViewItem.ListViewSubItem
