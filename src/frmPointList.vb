@@ -298,7 +298,7 @@ Public Class frmPointList
         Dim StartUpPath As String
         Try
             Dim frmView As New frmReportViewer
-            Dim Data As New DataSet
+            Dim Data As DataSet
             Me.Cursor = Cursors.WaitCursor
             frmView.WindowState = FormWindowState.Maximized
 
@@ -500,7 +500,6 @@ Public Class frmPointList
         Dim i As Integer
         Dim pdReport As System.Drawing.Printing.PrintDocument
         Try
-            i = 1
             ' One PrintDocument per copy. A NoOfCopy of zero or less prints nothing.
             For i = 1 To NoOfCopy
                 pdReport = New System.Drawing.Printing.PrintDocument()
@@ -532,8 +531,6 @@ Public Class frmPointList
         Dim strSQL As String
         Dim X As Single
         Dim Y As Single
-        Dim lStartX As Single
-        Dim lStartY As Single
         Dim LineSpace As Integer
         Const FontName As String = "Courier New"
         Const FontSize As Integer = 8
@@ -541,16 +538,11 @@ Public Class frmPointList
         Dim tmpCustomerID As Integer
         Dim intPointStatus As Integer
         Dim strDate, strRemark As String
-        Dim decPointTotal, decPointRedeen As Decimal
+        Dim decPointTotal, decPointRedeem As Decimal
         Dim blnPCollect As Boolean
         Dim decTlorveVelTotal, decTlorveVelRedeen As Decimal
 
         Try
-            X = 0
-            Y = 0
-            lStartX = args.MarginBounds.Left
-            lStartY = args.MarginBounds.Top
-
             ' Positions are measured from the graphics origin, not from MarginBounds.
             X = 0
             Y = 5
@@ -622,7 +614,7 @@ Public Class frmPointList
                     strDate = DisplayDate(ListDataReader.Item("PointDate"))
                     strRemark = ProcessNull.GetString(ListDataReader.Item("Remarks"))
                     decPointTotal = ProcessNull.GetDecimal(ListDataReader.Item("PointTotal"))
-                    decPointRedeen = ProcessNull.GetDecimal(ListDataReader.Item("PointRedeem"))
+                    decPointRedeem = ProcessNull.GetDecimal(ListDataReader.Item("PointRedeem"))
                     blnPCollect = ProcessNull.GetBoolean(ListDataReader.Item("PCollect"))
 
                     If blnPCollect Then
@@ -636,7 +628,7 @@ Public Class frmPointList
                     Else
                         ' Redeem rows print PointRedeem as a negative number, e.g. 30 prints as "
                         ' -30". Collect rows print PointTotal instead.
-                        args.Graphics.DrawString(strDate & Strings.Left(strRemark & Space(23), 23) & Strings.Right(Space(5) & decPointRedeen * -1, 5), fntBold, Brushes.Black, X, Y)
+                        args.Graphics.DrawString(strDate & Strings.Left(strRemark & Space(23), 23) & Strings.Right(Space(5) & decPointRedeem * -1, 5), fntBold, Brushes.Black, X, Y)
                         Y = Y + LineSpace
                     End If
 
