@@ -175,7 +175,7 @@ Public Class frmSMSSender
         Try
             conn = GetConnection()
 
-            Dim strSenderName As String = CStr(txtSenderName.Text.Trim)
+            Dim strSenderName As String = txtSenderName.Text.Trim
 
             ' Update mode uses the SMSSenderID stored by EditRecord.
             If modeAdd = True Then
@@ -211,7 +211,7 @@ Public Class frmSMSSender
         Try
 
             'Check  Name
-            If CStr(txtSenderName.Text.Trim) = String.Empty Then
+            If txtSenderName.Text.Trim = String.Empty Then
                 If LC = 0 Then
                     ShowWarning("Please Key In Sender Name", "Warning")
                     txtSenderName.Focus()
@@ -301,20 +301,20 @@ Public Class frmSMSSender
             ' No and Cancel both leave the record untouched.
             If result = Windows.Forms.DialogResult.Yes Then
                 'Get Sender
-                Dim intUserID As Integer = 0
+                Dim intSMSSenderID As Integer = 0
                 ' The focused row's index is used as the row index into dv.
                 Dim intRow As Integer = lvwList.FocusedItem.Index
-                intUserID = CInt(dv(intRow)("SMSSenderID"))
+                intSMSSenderID = CInt(dv(intRow)("SMSSenderID"))
 
 
                 conn = GetConnection()
 
                 'Delete record
-                strSQL = "DELETE FROM SMSSender WHERE SMSSenderID = " & intUserID
+                strSQL = "DELETE FROM SMSSender WHERE SMSSenderID = " & intSMSSenderID
 
-                Dim cmdUser As OleDbCommand = New OleDbCommand(strSQL, conn)
-                cmdUser.ExecuteNonQuery()
-                cmdUser.Dispose()
+                Dim cmdDelete As OleDbCommand = New OleDbCommand(strSQL, conn)
+                cmdDelete.ExecuteNonQuery()
+                cmdDelete.Dispose()
 
                 'Disconnect Database
                 conn.Close()
