@@ -104,37 +104,37 @@ Public Class frmUserList
             If dv.Count > 0 Then
                 Dim i As Integer
                 For i = 0 To dv.Count - 1
-                    Dim Li As New ListViewItem
+                    Dim lvwItem As New ListViewItem
                     ' The number shown is the row position, not the user ID.
-                    Li.Text = (i + 1).ToString
+                    lvwItem.Text = (i + 1).ToString
 
-                    Dim Sub1 = New ListViewItem.ListViewSubItem
-                    Sub1.Text = ProcessNull.GetString(dv(i).Row("FullName"))
-                    Li.SubItems.Add(Sub1)
+                    Dim lvwSubItem = New ListViewItem.ListViewSubItem
+                    lvwSubItem.Text = ProcessNull.GetString(dv(i).Row("FullName"))
+                    lvwItem.SubItems.Add(lvwSubItem)
 
-                    Sub1 = New ListViewItem.ListViewSubItem
-                    Sub1.Text = ProcessNull.GetString(dv(i).Row("UserName"))
-                    Li.SubItems.Add(Sub1)
+                    lvwSubItem = New ListViewItem.ListViewSubItem
+                    lvwSubItem.Text = ProcessNull.GetString(dv(i).Row("UserName"))
+                    lvwItem.SubItems.Add(lvwSubItem)
 
-                    Sub1 = New ListViewItem.ListViewSubItem
-                    Sub1.Text = GetUserGroup(ProcessNull.GetInt16(dv(i).Row("UserGroup")))
-                    Li.SubItems.Add(Sub1)
+                    lvwSubItem = New ListViewItem.ListViewSubItem
+                    lvwSubItem.Text = GetUserGroup(ProcessNull.GetInt16(dv(i).Row("UserGroup")))
+                    lvwItem.SubItems.Add(lvwSubItem)
 
-                    Sub1 = New ListViewItem.ListViewSubItem
-                    Sub1.Text = ProcessNull.GetYesNo(dv(i).Row("AllowDelete"))
-                    Li.SubItems.Add(Sub1)
+                    lvwSubItem = New ListViewItem.ListViewSubItem
+                    lvwSubItem.Text = ProcessNull.GetYesNo(dv(i).Row("AllowDelete"))
+                    lvwItem.SubItems.Add(lvwSubItem)
 
-                    Sub1 = New ListViewItem.ListViewSubItem
+                    lvwSubItem = New ListViewItem.ListViewSubItem
                     ' A null date makes CDate throw, which stops the fill, leaving the list partly
                     ' built and logging the error.
-                    Sub1.Text = DisplayDateTime(CDate(dv(i).Row("CreatedOn")))
-                    Li.SubItems.Add(Sub1)
+                    lvwSubItem.Text = DisplayDateTime(CDate(dv(i).Row("CreatedOn")))
+                    lvwItem.SubItems.Add(lvwSubItem)
 
-                    Sub1 = New ListViewItem.ListViewSubItem
-                    Sub1.Text = DisplayDateTime(CDate(dv(i).Row("UpdatedOn")))
-                    Li.SubItems.Add(Sub1)
+                    lvwSubItem = New ListViewItem.ListViewSubItem
+                    lvwSubItem.Text = DisplayDateTime(CDate(dv(i).Row("UpdatedOn")))
+                    lvwItem.SubItems.Add(lvwSubItem)
 
-                    lvwList.Items.Add(Li)
+                    lvwList.Items.Add(lvwItem)
                 Next
             End If
             ' Clearing the items drops the selection, so Edit stays off until a row is selected
@@ -219,11 +219,11 @@ Public Class frmUserList
             End If
             If choice = Windows.Forms.DialogResult.Yes Then
                 cn = GetConnection()
-                Dim lRecord As Integer
+                Dim intUserID As Integer
                 ' Deletion follows the ticked boxes, not the selection or focus.
                 For index = 0 To lvwList.Items.Count - 1
                     If lvwList.Items.Item(index).Checked = True Then
-                        lRecord = dv.Item(index).Item("ID")
+                        intUserID = dv.Item(index).Item("ID")
                         ' The user count is read again before every delete, so the last account
                         ' survives. With 3 users all ticked, the first two deletes run (counts 3
                         ' and 2) and the third is skipped (count 1).
@@ -231,7 +231,7 @@ Public Class frmUserList
                             strSQL = "DELETE FROM Users WHERE ID = ?"
                             Dim cmdDelete As OleDb.OleDbCommand
                             cmdDelete = New OleDb.OleDbCommand(strSQL, cn)
-                            cmdDelete.Parameters.AddWithValue("@ID", lRecord)
+                            cmdDelete.Parameters.AddWithValue("@ID", intUserID)
                             cmdDelete.ExecuteNonQuery()
                             cmdDelete.Dispose()
                         End If
@@ -258,14 +258,14 @@ Public Class frmUserList
         Try
             cn = GetConnection()
             strSQL = "SELECT COUNT(*) AS CNT FROM Users"
-            Dim i As Integer = 0
+            Dim iCount As Integer = 0
             Dim cmdCount As New OleDb.OleDbCommand(strSQL, cn)
-            i = cmdCount.ExecuteScalar
+            iCount = cmdCount.ExecuteScalar
             cmdCount.Dispose()
             cn.Close()
             ' Only a count of exactly 1 blocks deletion. An error while counting, shown, also
             ' blocks it.
-            If i = 1 Then
+            If iCount = 1 Then
                 Return False
             Else
                 Return True
