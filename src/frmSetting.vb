@@ -67,7 +67,7 @@ Public Class frmSetting
       Me.cboLanguage.SelectedIndex = LC
 
       'load day remind
-      Dim i As Integer = 60
+      Dim i As Integer
       ' Reminder choices run from 1 to 60 days.
       For i = 1 To 60
         Me.cboDayRemind.Items.Add(i)
