@@ -213,16 +213,16 @@ Public Class frmProductList
         Dim cn As OleDb.OleDbConnection = Nothing
         Try
             Dim iIndex As Integer
-            Dim DialogResult As DialogResult
+            Dim result As DialogResult
             If LC = 0 Then
-                DialogResult = ShowYesNo("Do You Want To Delete These Products?", "Delete Products")
+                result = ShowYesNo("Do You Want To Delete These Products?", "Delete Products")
             ElseIf LC = 1 Then
-                DialogResult = ShowYesNo("您确定要删除这些货品?", "删除货品")
+                result = ShowYesNo("您确定要删除这些货品?", "删除货品")
             ElseIf LC = 2 Then
-                DialogResult = ShowYesNo("Kamu Pasti Nak Memadam Produk?", "Memadam Produk")
+                result = ShowYesNo("Kamu Pasti Nak Memadam Produk?", "Memadam Produk")
             End If
 
-            If DialogResult = Windows.Forms.DialogResult.Yes Then
+            If result = Windows.Forms.DialogResult.Yes Then
                 cn = GetConnection()
                 ' Each checked product is deleted with its own command. If one delete throws, the
                 ' earlier ones remain, the error is shown and the list is reloaded all the same.
