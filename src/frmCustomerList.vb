@@ -573,7 +573,7 @@ Public Class frmCustomerList
         Dim cn As OleDbConnection = Nothing
         Try
             Dim fReportViewer As New frmReportViewer
-            Dim ds As New DataSet
+            Dim ds As DataSet
             Cursor = Cursors.WaitCursor
             fReportViewer.WindowState = FormWindowState.Maximized
 

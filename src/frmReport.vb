@@ -265,18 +265,18 @@ Public Class frmReport
         Dim cn As OleDbConnection = Nothing
         Try
             Dim objReport As New frmReportViewer
-            Dim ds As New DataSet
+            Dim ds As DataSet
             Me.Cursor = Cursors.WaitCursor
             cn = GetConnection()
 
             If rdoSMS.Checked = True Then ' SMS Report
 
-                Dim d1 As String = FormatSQLDateTime(dtpFrom.Value, "00:00:00")
-                Dim d2 As String = FormatSQLDateTime(dtpTo.Value, "23:59:59")
+                Dim strFromDate As String = FormatSQLDateTime(dtpFrom.Value, "00:00:00")
+                Dim strToDate As String = FormatSQLDateTime(dtpTo.Value, "23:59:59")
                 ' Index 0 is "All" and means no status filter. Any other index filters on the
                 ' item's own text (SUCCESS or FAIL), so those words must equal the stored Status
                 ' values.
-                Dim st As Integer = cboStatus.SelectedIndex
+                Dim intStatus As Integer = cboStatus.SelectedIndex
 
                 ' The fixed SMSListID > 0 condition gives the query a WHERE clause, so every
                 ' optional filter below can start with AND.
@@ -289,10 +289,10 @@ Public Class frmReport
                     ' The time parts make the range cover whole days. From 1 Mar to 3 Mar covers 1
                     ' Mar 00:00:00 through 3 Mar 23:59:59. The # delimiters are the Access
                     ' date-literal syntax.
-                    strSQL &= " AND SMSList.SMSDate BETWEEN #" & d1 & "# AND #" & d2 & "# "
+                    strSQL &= " AND SMSList.SMSDate BETWEEN #" & strFromDate & "# AND #" & strToDate & "# "
                 End If
 
-                If st > 0 Then
+                If intStatus > 0 Then
                     ' The ORDER BY is added only in this branch. With "All" chosen, the SQL
                     ' carries no ORDER BY clause. Nothing may be appended to strSQL after this
                     ' line while a status is set, because the clause must stay last.
@@ -303,7 +303,7 @@ Public Class frmReport
                 ' dsSMSReport that the .rpt file reads.
                 ds = New dsSMSReport
                 Dim da As New OleDbDataAdapter(strSQL, cn)
-                If st > 0 Then
+                If intStatus > 0 Then
                     Dim status As String = cboStatus.Text.Trim
                     da.SelectCommand.Parameters.AddWithValue("?", status)
                 End If
@@ -334,11 +334,11 @@ Public Class frmReport
                                     "LEFT JOIN VW_CustomerPointRedeem ON Customer.CustomerID = VW_CustomerPointRedeem.CustomerID " & _
                                     "WHERE Customer.IsDeleted = 0 "
 
-                Dim d1 As String = FormatSQLDateTime(dtpFrom.Value, "00:00:00")
-                Dim d2 As String = FormatSQLDateTime(dtpTo.Value, "23:59:59")
+                Dim strFromDate As String = FormatSQLDateTime(dtpFrom.Value, "00:00:00")
+                Dim strToDate As String = FormatSQLDateTime(dtpTo.Value, "23:59:59")
 
                 If chkAll.Checked = False Then
-                    strSQL &= " AND Customer.DateReg  BETWEEN #" & d1 & "# AND #" & d2 & "# "
+                    strSQL &= " AND Customer.DateReg  BETWEEN #" & strFromDate & "# AND #" & strToDate & "# "
                 End If
 
                 Dim Gender As String = cboGender.Text.Trim
@@ -389,8 +389,8 @@ Public Class frmReport
 
             ElseIf rdoRanking.Checked = True Then ' Ranking Report
 
-                Dim d1 As String = FormatSQLDateTime(dtpFrom.Value, "00:00:00")
-                Dim d2 As String = FormatSQLDateTime(dtpTo.Value, "23:59:59")
+                Dim strFromDate As String = FormatSQLDateTime(dtpFrom.Value, "00:00:00")
+                Dim strToDate As String = FormatSQLDateTime(dtpTo.Value, "23:59:59")
                 Dim strwhere As String = ""
                 Dim values As New List(Of String)
 
@@ -403,7 +403,7 @@ Public Class frmReport
                 ' The ranking filters on PointTrans.PointDate, so only points dated within the
                 ' range are summed. The customer report filters on Customer.DateReg instead.
                 If chkAll.Checked = False Then
-                    strSQL &= " AND PointTrans.PointDate BETWEEN #" & d1 & "# AND #" & d2 & "# "
+                    strSQL &= " AND PointTrans.PointDate BETWEEN #" & strFromDate & "# AND #" & strToDate & "# "
                 End If
 
                 Dim Gender As String = cboGender.Text.Trim
