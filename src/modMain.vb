@@ -128,11 +128,7 @@ Module modMain
 
     Public Function imgIcon(ByVal ImageName As String) As Image
 
-        Dim img As Image = Nothing        'initialize icon
-
-        img = New Bitmap(Assembly.GetExecutingAssembly.GetManifestResourceStream(ImageName))
-
-        Return img
+        Return New Bitmap(Assembly.GetExecutingAssembly.GetManifestResourceStream(ImageName))
 
     End Function
 
@@ -157,12 +153,7 @@ Module modMain
 
     Public Function GetFileSize(ByVal MyFilePath As String) As Long
 
-        Dim myFile As FileInfo
-
-
-        myFile = New FileInfo(MyFilePath)
-
-        Return myFile.Length
+        Return New FileInfo(MyFilePath).Length
     End Function
 
     Public Function ConvertBytes(ByVal bytes As Long, ByVal convertTo As convTo) As Double
