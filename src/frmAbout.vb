@@ -1,7 +1,7 @@
 Public Class frmAbout
 
     Private Sub frmAbout_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        If LC = 1 Then
+        If LC = Language.Chinese Then
             Me.Text = "关于"
             btnClose.Text = "关闭"
         End If

@@ -17,13 +17,13 @@ Public Class frmBirthday
             .MultiSelect = False
             .CheckBoxes = True
             .GridLines = True
-            If LC = 0 Then
+            If LC = Language.English Then
                 .Columns.Add("No.", 50, HorizontalAlignment.Left)
                 .Columns.Add("Customer Name", 250, HorizontalAlignment.Left)
                 .Columns.Add("Birthday", 100, HorizontalAlignment.Left)
                 .Columns.Add("Mobile Phone", 120, HorizontalAlignment.Left)
                 .Columns.Add("Card ID", 120, HorizontalAlignment.Left)
-            ElseIf LC = 1 Then
+            ElseIf LC = Language.Chinese Then
                 .Columns.Add("编号", 50, HorizontalAlignment.Left)
                 .Columns.Add("顾客名字", 250, HorizontalAlignment.Left)
                 .Columns.Add("生日", 100, HorizontalAlignment.Left)
@@ -54,7 +54,7 @@ Public Class frmBirthday
 
 #Region " Load Language "
     Private Sub LoadLanguage()
-        If LC = 1 Then
+        If LC = Language.Chinese Then
             Me.Text = "生日"
             btnGreeting.Text = "已祝贺"
             btnClose.Text = "关闭"
@@ -118,7 +118,7 @@ Public Class frmBirthday
     ''' </summary>
     Private Sub btnGreeting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGreeting.Click
         If lvwList.CheckedItems.Count = 0 Then
-            If LC = 0 Then
+            If LC = Language.English Then
                 ShowWarning("Please Select Customer", "Birthday")
             Else
                 ShowWarning("请选择顾客", "生日")

@@ -22,12 +22,12 @@ Public Class frmCardPrint
             .FullRowSelect = True
             .MultiSelect = False
             .GridLines = True
-            If LC = 0 Then
+            If LC = Language.English Then
                 .Columns.Add("No.", 50, HorizontalAlignment.Left)
                 .Columns.Add("Customer Name", 250, HorizontalAlignment.Left)
                 .Columns.Add("Card ID", 120, HorizontalAlignment.Left)
                 .Columns.Add("Mobile Phone", 120, HorizontalAlignment.Left)
-            ElseIf LC = 1 Then
+            ElseIf LC = Language.Chinese Then
                 .Columns.Add("编号", 50, HorizontalAlignment.Left)
                 .Columns.Add("顾客名字", 250, HorizontalAlignment.Left)
                 .Columns.Add("卡ID", 120, HorizontalAlignment.Left)
@@ -57,7 +57,7 @@ Public Class frmCardPrint
 
 #Region " Load Language "
     Private Sub LoadLanguage()
-        If LC = 1 Then
+        If LC = Language.Chinese Then
             Me.Text = "打印会员卡"
             GroupBox1.Text = "会员卡"
             Label1.Text = "顾客名字 / 卡ID"
@@ -123,7 +123,7 @@ Public Class frmCardPrint
 
     Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
         If lvwList.SelectedItems.Count = 0 Then
-            If LC = 0 Then
+            If LC = Language.English Then
                 ShowWarning("Please Select Customer To Print", "Print Member Card")
             Else
                 ShowWarning("请选择顾客给打印", "打印会员卡")

@@ -16,7 +16,7 @@ Public Class frmCustomerList
             .GridLines = True
 
             ' The column order here must match the sub-item order added in DisplayRecord.
-            If LC = 0 Then
+            If LC = Language.English Then
                 .Columns.Add("No.", 50, HorizontalAlignment.Left)
                 .Columns.Add("Customer Name", 250, HorizontalAlignment.Left)
                 .Columns.Add("Date Register", 100, HorizontalAlignment.Left)
@@ -39,7 +39,7 @@ Public Class frmCustomerList
                 .Columns.Add("Country", 80, HorizontalAlignment.Left)
                 .Columns.Add("Created On", 150, HorizontalAlignment.Left)
                 .Columns.Add("Updated On", 150, HorizontalAlignment.Left)
-            ElseIf LC = 1 Then
+            ElseIf LC = Language.Chinese Then
                 .Columns.Add("编号", 50, HorizontalAlignment.Left)
                 .Columns.Add("顾客名字", 250, HorizontalAlignment.Left)
                 .Columns.Add("注册日期", 100, HorizontalAlignment.Left)
@@ -120,7 +120,7 @@ Public Class frmCustomerList
     End Sub
 
     Private Sub LoadLanguage()
-        If LC = 1 Then
+        If LC = Language.Chinese Then
             Me.Text = "顾客目录"
             GroupBox1.Text = "顾客详细"
             Label1.Text = "顾客名字"
@@ -163,7 +163,7 @@ Public Class frmCustomerList
     Private Sub LoadSorting()
         Try
             With cboSortBy
-                If LC = 0 Then
+                If LC = Language.English Then
                     .Items.Add("Customer Name")
                     .Items.Add("Date Register")
                     .Items.Add("Card ID")
@@ -172,7 +172,7 @@ Public Class frmCustomerList
                     .Items.Add("IC No")
                     .Items.Add("Mobile Phone")
 
-                ElseIf LC = 1 Then
+                ElseIf LC = Language.Chinese Then
                     .Items.Add("顾客名字")
                     .Items.Add("注册日期")
                     .Items.Add("卡ID")
@@ -308,9 +308,9 @@ Public Class frmCustomerList
                     Dim sex As String = ""
                     ' With LC 1 and 2, any value other than "Male", empty included, shows the
                     ' female label.
-                    If LC = 0 Then
+                    If LC = Language.English Then
                         sex = ProcessNull.GetString(dv.Item(i).Row("Gender"))
-                    ElseIf LC = 1 Then
+                    ElseIf LC = Language.Chinese Then
                         If ProcessNull.GetString(dv.Item(i).Row("Gender")) = "Male" Then
                             sex = "男生"
                         Else
@@ -476,9 +476,9 @@ Public Class frmCustomerList
             Dim intCustomerID As Integer
 
             Dim result As DialogResult
-            If LC = 0 Then
+            If LC = Language.English Then
                 result = ShowYesNo("Do You Want To Delete These Customer?", "Delete Customer")
-            ElseIf LC = 1 Then
+            ElseIf LC = Language.Chinese Then
                 result = ShowYesNo("您确定要删除这些顾客?", "删除顾客")
             ElseIf LC = 2 Then
                 result = ShowYesNo("Kamu Pasti Nak Memadam Pelanggan?", "Memadam Pelanggan")

@@ -28,7 +28,7 @@ Public Class frmCustomerPoint
             .CheckBoxes = True
             .HideSelection = False
             .GridLines = True
-            If LC = 0 Then
+            If LC = Language.English Then
                 .Columns.Add("No.", 50, HorizontalAlignment.Left)
                 .Columns.Add("Customer Name", 250, HorizontalAlignment.Left)
                 .Columns.Add("Date", 100, HorizontalAlignment.Left)
@@ -39,7 +39,7 @@ Public Class frmCustomerPoint
                 .Columns.Add("Remarks", 150, HorizontalAlignment.Left)
                 .Columns.Add("Created On", 150, HorizontalAlignment.Left)
                 .Columns.Add("Updated On", 150, HorizontalAlignment.Left)
-            ElseIf LC = 1 Then
+            ElseIf LC = Language.Chinese Then
                 .Columns.Add("编号", 50, HorizontalAlignment.Left)
                 .Columns.Add("顾客名字", 250, HorizontalAlignment.Left)
                 .Columns.Add("日期", 100, HorizontalAlignment.Left)
@@ -62,7 +62,7 @@ Public Class frmCustomerPoint
             .CheckBoxes = True
             .HideSelection = False
             .GridLines = True
-            If LC = 0 Then
+            If LC = Language.English Then
                 .Columns.Add("No.", 50, HorizontalAlignment.Left)
                 .Columns.Add("Customer Name", 250, HorizontalAlignment.Left)
                 .Columns.Add("Date", 100, HorizontalAlignment.Left)
@@ -73,7 +73,7 @@ Public Class frmCustomerPoint
                 .Columns.Add("Remarks", 150, HorizontalAlignment.Left)
                 .Columns.Add("Created On", 150, HorizontalAlignment.Left)
                 .Columns.Add("Updated On", 150, HorizontalAlignment.Left)
-            ElseIf LC = 1 Then
+            ElseIf LC = Language.Chinese Then
                 .Columns.Add("编号", 50, HorizontalAlignment.Left)
                 .Columns.Add("顾客名字", 250, HorizontalAlignment.Left)
                 .Columns.Add("日期", 100, HorizontalAlignment.Left)
@@ -108,7 +108,7 @@ Public Class frmCustomerPoint
 
     Private Sub LoadLanguage()
 
-        If LC = 1 Then
+        If LC = Language.Chinese Then
             Me.Text = "顾客目录"
             Me.GroupBox1.Text = "顾客详细"
             Me.Label1.Text = "顾客名字"

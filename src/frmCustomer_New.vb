@@ -225,7 +225,7 @@ Public Class frmCustomer_New
     Private Function Validation()
         Try
             If txtCustomerName.Text.Trim = String.Empty Then
-                If LC = 0 Then
+                If LC = Language.English Then
                     ShowWarning("Please Key In Customer Name", "Warning")
                 Else
                     ShowWarning("请输入顾客名字", "警告")

@@ -14,7 +14,7 @@ Public Class frmLogin
     End Sub
 
     Private Sub LoadLanguage()
-        If LC = 1 Then
+        If LC = Language.Chinese Then
             Me.Text = "登录"
             Label1.Text = "用户名字"
             Label2.Text = "密码"
@@ -30,7 +30,7 @@ Public Class frmLogin
 
     Private Function Validation() As Boolean
         If txtUserName.Text.Trim = String.Empty Then
-            If LC = 0 Then
+            If LC = Language.English Then
                 ShowWarning("Please Key In User Name", "Warning")
             Else
                 ShowWarning("请输入用户名字", "警告")
@@ -77,7 +77,7 @@ Public Class frmLogin
                 m_frmCaller.EnableMenu()
                 Me.Close()
             Else
-                If LC = 0 Then
+                If LC = Language.English Then
                     ShowWarning("Invalid User Name Or Password", "Warning")
                 Else
                     ShowWarning("用户名字或密码不正确", "警告")

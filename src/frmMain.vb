@@ -69,7 +69,7 @@ Public Class frmMain
     Private Sub LoadLanguage()
         ' 0 gives English labels and 1 gives Chinese. Any other value leaves the current text
         ' unchanged.
-        If LC = 0 Then
+        If LC = Language.English Then
             mnuEnglish.Text = "English"
             mnuChinese.Text = "Chinese"
             btnConnect.Text = "Connect"
@@ -87,7 +87,7 @@ Public Class frmMain
             btnAbout.Text = "About"
             btnLanguage.Text = "Language"
             btnExit.Text = "Exit"
-        ElseIf LC = 1 Then
+        ElseIf LC = Language.Chinese Then
             mnuEnglish.Text = "英语"
             mnuChinese.Text = "华语"
             btnConnect.Text = "连接"
@@ -112,7 +112,7 @@ Public Class frmMain
         Try
             ' LC is reset first, so an empty Setting table or a failed read leaves English
             ' selected.
-            LC = 0
+            LC = Language.English
             Dim conn As OleDb.OleDbConnection
             conn = GetConnection()
             strSQL = "SELECT * FROM Setting"
@@ -132,7 +132,7 @@ Public Class frmMain
             conn.Close()
 
             ' Any LC other than 0 checks the Chinese item. LoadLanguage only relabels for 0 or 1.
-            If LC = 0 Then
+            If LC = Language.English Then
                 mnuEnglish.Checked = True
                 mnuChinese.Checked = False
             Else
@@ -164,7 +164,7 @@ Public Class frmMain
         mnuEnglish.Checked = False
         mnuChinese.Checked = True
         ' On success LoadSetting re-sets both menu checks from the stored value.
-        If SaveSetting(1) Then
+        If SaveSetting(Language.Chinese) Then
             LoadSetting()
             LoadLanguage()
         End If
@@ -174,7 +174,7 @@ Public Class frmMain
         mnuEnglish.Checked = True
         mnuChinese.Checked = False
         ' On success LoadSetting re-sets both menu checks from the stored value.
-        If SaveSetting(0) Then
+        If SaveSetting(Language.English) Then
             LoadSetting()
             LoadLanguage()
         End If

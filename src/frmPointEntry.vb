@@ -44,7 +44,7 @@ Public Class frmPointEntry
     End Sub
 
     Private Sub LoadLanguage()
-        If LC = 1 Then
+        If LC = Language.Chinese Then
             Me.Text = "进入分数"
             Me.GroupBox1.Text = "顾客详细"
             Me.Label1.Text = "顾客名字"
@@ -84,12 +84,12 @@ Public Class frmPointEntry
             .MultiSelect = False
             .GridLines = True
             ' The column order must match the sub-items added in DisplayRecord.
-            If LC = 0 Then
+            If LC = Language.English Then
                 .Columns.Add("No.", 50, HorizontalAlignment.Left)
                 .Columns.Add("Type", 90, HorizontalAlignment.Left)
                 .Columns.Add("Name", 340, HorizontalAlignment.Left)
                 .Columns.Add("Point", 80, HorizontalAlignment.Right)
-            ElseIf LC = 1 Then
+            ElseIf LC = Language.Chinese Then
                 .Columns.Add("编号", 50, HorizontalAlignment.Left)
                 .Columns.Add("类型", 90, HorizontalAlignment.Left)
                 .Columns.Add("名字", 340, HorizontalAlignment.Left)
@@ -266,10 +266,10 @@ Public Class frmPointEntry
 
             For i As Integer = 0 To dtTemp.Rows.Count - 1
                 If dtTemp.Rows(i)("Type") = 0 Then
-                    strType = IIf(LC = 1, "服务", "Services")
+                    strType = IIf(LC = Language.Chinese, "服务", "Services")
                     decServices = decServices + dtTemp.Rows(i)("Point")
                 Else
-                    strType = IIf(LC = 1, "货品", "Product")
+                    strType = IIf(LC = Language.Chinese, "货品", "Product")
                     decProduct = decProduct + dtTemp.Rows(i)("Point")
                 End If
 
@@ -304,7 +304,7 @@ Public Class frmPointEntry
 
     Private Sub btnAddServices_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddServices.Click
         If cboServices.SelectedIndex < 0 Then
-            If LC = 0 Then
+            If LC = Language.English Then
                 ShowWarning("Please Select Services", "Warning")
             Else
                 ShowWarning("请选择服务", "警告")
@@ -320,7 +320,7 @@ Public Class frmPointEntry
 
     Private Sub btnAddProduct_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAddProduct.Click
         If cboProduct.SelectedIndex < 0 Then
-            If LC = 0 Then
+            If LC = Language.English Then
                 ShowWarning("Please Select Product", "Warning")
             Else
                 ShowWarning("请选择货品", "警告")
@@ -336,7 +336,7 @@ Public Class frmPointEntry
     ''' <summary>A line's points must be a number.</summary>
     Private Function CheckPoint(ByVal txtPoint As TextBox) As Boolean
         If Not IsNumeric(txtPoint.Text.Trim) Then
-            If LC = 0 Then
+            If LC = Language.English Then
                 ShowWarning("Please Key In Point", "Warning")
             Else
                 ShowWarning("请输入分数", "警告")
@@ -350,7 +350,7 @@ Public Class frmPointEntry
     ''' <summary>Removes the selected line.</summary>
     Private Sub btnRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRemove.Click
         If lvwList.SelectedItems.Count = 0 Then
-            If LC = 0 Then
+            If LC = Language.English Then
                 ShowWarning("Please Select Item To Remove", "Warning")
             Else
                 ShowWarning("请选择项目给删除", "警告")
@@ -374,7 +374,7 @@ Public Class frmPointEntry
 
     Private Function Validation() As Boolean
         If dtTemp.Rows.Count = 0 Then
-            If LC = 0 Then
+            If LC = Language.English Then
                 ShowWarning("Please Add Services Or Product", "Warning")
             Else
                 ShowWarning("请添加服务或货品", "警告")

@@ -18,7 +18,7 @@ Public Class frmPointList
             .GridLines = True
             ' Columns are only added for LC 0 and 1. Their order must match the order of the
             ' sub-items added in DisplayRecord.
-            If LC = 0 Then
+            If LC = Language.English Then
                 .Columns.Add("No.", 50, HorizontalAlignment.Left)
                 .Columns.Add("Customer Name", 250, HorizontalAlignment.Left)
                 .Columns.Add("IC No", 100, HorizontalAlignment.Left)
@@ -31,7 +31,7 @@ Public Class frmPointList
                 .Columns.Add("Remarks", 150, HorizontalAlignment.Left)
                 .Columns.Add("Created On", 150, HorizontalAlignment.Left)
                 .Columns.Add("Updated On", 150, HorizontalAlignment.Left)
-            ElseIf LC = 1 Then
+            ElseIf LC = Language.Chinese Then
                 .Columns.Add("编号", 50, HorizontalAlignment.Left)
                 .Columns.Add("顾客名字", 250, HorizontalAlignment.Left)
                 .Columns.Add("身份证号码", 100, HorizontalAlignment.Left)
@@ -82,7 +82,7 @@ Public Class frmPointList
 
     Private Sub LoadLanguage()
 
-        If LC = 1 Then
+        If LC = Language.Chinese Then
             Me.Text = "顾客分数目录"
             Me.GroupBox1.Text = "顾客分数详细"
             Me.Label2.Text = "日期由"
@@ -396,7 +396,7 @@ Public Class frmPointList
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         Dim blnDeleted As Boolean
         If lvwList.CheckedItems.Count = 0 Then
-            If LC = 0 Then
+            If LC = Language.English Then
                 ShowWarning("Please Select Record To Delete", "Delete Record")
             ElseIf LC = 2 Then
                 ShowWarning("Sila Pilih Rekod Untuk Dipadam", "Memadam Rekod")
@@ -426,9 +426,9 @@ Public Class frmPointList
         Dim intPointTransID As Integer
 
         Try
-            If LC = 0 Then
+            If LC = Language.English Then
                 rst = ShowYesNo("Do You Want To Delete These Point Transaction?", "Delete Point Transaction")
-            ElseIf LC = 1 Then
+            ElseIf LC = Language.Chinese Then
                 rst = ShowYesNo("您确定要删除这些分数交易?", "删除分数交易")
             ElseIf LC = 2 Then
                 rst = ShowYesNo("Kamu Pasti Nak Memadam Point Transaction?", "Memadam Point Transaction")

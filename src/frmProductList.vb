@@ -16,14 +16,14 @@ Public Class frmProductList
             .CheckBoxes = True
             .HideSelection = False
             .GridLines = True
-            If LC = 0 Then
+            If LC = Language.English Then
                 .Columns.Add("No.", 50, HorizontalAlignment.Left)
                 .Columns.Add("Brand Name", 150, HorizontalAlignment.Left)
                 .Columns.Add("Product Name", 250, HorizontalAlignment.Left)
                 .Columns.Add("Point", 80, HorizontalAlignment.Left)
                 .Columns.Add("Created On", 150, HorizontalAlignment.Left)
                 .Columns.Add("Updated On", 150, HorizontalAlignment.Left)
-            ElseIf LC = 1 Then
+            ElseIf LC = Language.Chinese Then
                 .Columns.Add("编号", 50, HorizontalAlignment.Left)
                 .Columns.Add("品牌", 150, HorizontalAlignment.Left)
                 .Columns.Add("货品名字", 250, HorizontalAlignment.Left)
@@ -65,7 +65,7 @@ Public Class frmProductList
     End Sub
 
     Private Sub LoadLanguage()
-        If LC = 1 Then
+        If LC = Language.Chinese Then
             Me.Text = "货品目录"
             GroupBox1.Text = "货品详细"
             Label1.Text = "货品名字"
@@ -195,7 +195,7 @@ Public Class frmProductList
     End Sub
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         If lvwList.CheckedItems.Count = 0 Then
-            If LC = 0 Then
+            If LC = Language.English Then
                 ShowWarning("Please Select Record To Delete", "Delete Record")
             ElseIf LC = 2 Then
                 ShowWarning("Sila Pilih Rekod Untuk Dipadam", "Memadam Rekod")
@@ -214,9 +214,9 @@ Public Class frmProductList
         Try
             Dim iIndex As Integer
             Dim result As DialogResult
-            If LC = 0 Then
+            If LC = Language.English Then
                 result = ShowYesNo("Do You Want To Delete These Products?", "Delete Products")
-            ElseIf LC = 1 Then
+            ElseIf LC = Language.Chinese Then
                 result = ShowYesNo("您确定要删除这些货品?", "删除货品")
             ElseIf LC = 2 Then
                 result = ShowYesNo("Kamu Pasti Nak Memadam Produk?", "Memadam Produk")

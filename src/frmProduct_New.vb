@@ -16,7 +16,7 @@ Public Class frmProduct_New
     End Sub
 
     Private Sub LoadLanguage()
-        If LC = 1 Then
+        If LC = Language.Chinese Then
             Me.Text = "货品"
             Label1.Text = "品牌"
             Label2.Text = "货品名字"
@@ -74,7 +74,7 @@ Public Class frmProduct_New
 
     Private Function Validation() As Boolean
         If txtProductName.Text.Trim = String.Empty Then
-            If LC = 0 Then
+            If LC = Language.English Then
                 ShowWarning("Please Key In Product Name", "Warning")
             Else
                 ShowWarning("请输入货品名字", "警告")
@@ -83,7 +83,7 @@ Public Class frmProduct_New
             Return False
         End If
         If Not IsNumeric(txtPoint.Text.Trim) Then
-            If LC = 0 Then
+            If LC = Language.English Then
                 ShowWarning("Please Key In Point As A Number", "Warning")
             Else
                 ShowWarning("请输入数字分数", "警告")

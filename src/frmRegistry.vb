@@ -10,7 +10,7 @@ Public Class frmRegistry
     End Sub
 
     Private Sub LoadLanguage()
-        If LC = 1 Then
+        If LC = Language.Chinese Then
             Me.Text = "注册"
             Label1.Text = "产品钥匙"
             btnRegister.Text = "注册"
@@ -39,7 +39,7 @@ Public Class frmRegistry
             bolRegistry = True
             Me.Close()
         Else
-            If LC = 0 Then
+            If LC = Language.English Then
                 ShowWarning("Invalid Product Key", "Warning")
             Else
                 ShowWarning("产品钥匙不正确", "警告")

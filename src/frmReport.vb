@@ -29,7 +29,7 @@ Public Class frmReport
     End Sub
     Private Sub LoadLanguage()
         ' Only LC = 1 replaces the captions. Any other value keeps the designer's English text.
-        If LC = 1 Then
+        If LC = Language.Chinese Then
             Me.Text = "报告"
             GroupBox1.Text = "选择报告"
             rdoSMS.Text = "短信报告"
@@ -71,10 +71,10 @@ Public Class frmReport
     ''' </summary>
     Public Sub LoadGender()
         Try
-            If LC = 0 Then
+            If LC = Language.English Then
                 cboGender.Items.Add("Male")
                 cboGender.Items.Add("Female")
-            ElseIf LC = 1 Then
+            ElseIf LC = Language.Chinese Then
                 cboGender.Items.Add("男生")
                 cboGender.Items.Add("女生")
             End If

@@ -12,7 +12,7 @@ Public Class frmReportViewer
 
     Private Sub LoadLanguage()
         ' The caption names the report, e.g. "Report - CustomerList".
-        If LC = 1 Then
+        If LC = Language.Chinese Then
             Me.Text = "报告 - " & strReportName
         Else
             Me.Text = "Report - " & strReportName
@@ -30,7 +30,7 @@ Public Class frmReportViewer
             strReportName = IO.Path.GetFileNameWithoutExtension(path.Replace("\", "/"))
             If File.Exists(path) Then Return True
 
-            If LC = 1 Then
+            If LC = Language.Chinese Then
                 ShowWarning("找不到报告文件: " & path, "警告")
             Else
                 ShowWarning("Report file not found: " & path, "Warning")

@@ -21,7 +21,7 @@ Public Class frmSMSList
             .GridLines = True
             ' Any LC other than 0 gets the Chinese headers, while LoadLanguage switches captions
             ' only for 1.
-            If LC = 0 Then
+            If LC = Language.English Then
                 .Columns.Add("No.", 50, HorizontalAlignment.Left)
                 .Columns.Add("Transaction Date", 150, HorizontalAlignment.Left)
                 .Columns.Add("Sent By", 120, HorizontalAlignment.Left)
@@ -59,7 +59,7 @@ Public Class frmSMSList
 
 #Region "Language..."
     Private Sub LoadLanguage()
-        If LC = 1 Then
+        If LC = Language.Chinese Then
             Me.Text = "短信发送目录"
             GroupBox1.Text = "短信详细"
             Label6.Text = "日期由"

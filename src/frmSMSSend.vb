@@ -23,7 +23,7 @@ Public Class frmSMSSend
             .MultiSelect = False
             .CheckBoxes = True
             .GridLines = True
-            If LC = 0 Then
+            If LC = Language.English Then
                 .Columns.Add("No.", 50, HorizontalAlignment.Left)
                 .Columns.Add("Customer Name", 250, HorizontalAlignment.Left)
                 .Columns.Add("Mobile Phone", 150, HorizontalAlignment.Left)
@@ -60,7 +60,7 @@ Public Class frmSMSSend
 
 #Region "Language..."
     Private Sub LoadLanguage()
-        If LC = 1 Then
+        If LC = Language.Chinese Then
             Me.Text = "发送短信"
             GroupBox1.Text = "短信详细"
             GroupBox2.Text = "发送给"
@@ -199,7 +199,7 @@ Public Class frmSMSSend
 
     Private Function Validation() As Boolean
         If lvwSendTo.CheckedItems.Count = 0 Then
-            If LC = 0 Then
+            If LC = Language.English Then
                 ShowWarning("Please Select Customer", "Warning")
             Else
                 ShowWarning("请选择顾客", "警告")
@@ -208,7 +208,7 @@ Public Class frmSMSSend
         End If
 
         If txtMessage.Text.Trim = String.Empty Then
-            If LC = 0 Then
+            If LC = Language.English Then
                 ShowWarning("Please Key In Message", "Warning")
             Else
                 ShowWarning("请输入短信内容", "警告")
@@ -315,7 +315,7 @@ Public Class frmSMSSend
             conn.Close()
             Me.Cursor = Cursors.Default
 
-            If LC = 0 Then
+            If LC = Language.English Then
                 ShowMessage("SMS Sent" & vbCrLf & "Success : " & intSuccess & "   Fail : " & intFail, "Send SMS")
             Else
                 ShowMessage("短信已经发送" & vbCrLf & "成功 : " & intSuccess & "   失败 : " & intFail, "发送短信")

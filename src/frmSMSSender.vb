@@ -31,7 +31,7 @@ Public Class frmSMSSender
             .GridLines = True
 
             ' LC 0 gives English headers and any other value Chinese.
-            If LC = 0 Then  'English
+            If LC = Language.English Then  'English
                 .Columns.Add("No.", 50, HorizontalAlignment.Left)
                 .Columns.Add("Sender Name", 120, HorizontalAlignment.Left)
                 .Columns.Add("Created On", 150, HorizontalAlignment.Left)
@@ -81,7 +81,7 @@ Public Class frmSMSSender
     End Sub
 
     Private Sub LoadLanguage()
-        If LC = 1 Then ' Chinese
+        If LC = Language.Chinese Then ' Chinese
             Me.Text = "短信发送ID"
             Me.GroupBox1.Text = "短信发送详细"
             Me.Label1.Text = "短信发送名字"
@@ -212,7 +212,7 @@ Public Class frmSMSSender
 
             'Check  Name
             If txtSenderName.Text.Trim = String.Empty Then
-                If LC = 0 Then
+                If LC = Language.English Then
                     ShowWarning("Please Key In Sender Name", "Warning")
                     txtSenderName.Focus()
 
@@ -258,7 +258,7 @@ Public Class frmSMSSender
 
 
             'Change button Add to Update
-            If LC = 0 Then
+            If LC = Language.English Then
                 btnAdd.Text = "&Update"
             Else
                 btnAdd.Text = "更新"
@@ -293,7 +293,7 @@ Public Class frmSMSSender
         Dim conn As OleDbConnection = Nothing
         Try
             Dim result As DialogResult
-            If LC = 0 Then
+            If LC = Language.English Then
                 result = ShowYesNoCancel("Do You Want To Delete This Record", "Delete Record")
             Else
                 result = ShowYesNoCancel("你确定要删除这个记录", "删除记录")
@@ -340,7 +340,7 @@ Public Class frmSMSSender
 
                 'Change button Update to Add New
                 modeAdd = True
-                If LC = 0 Then
+                If LC = Language.English Then
                     btnAdd.Text = "&Add"
                 Else
                     btnAdd.Text = "添新"

@@ -21,7 +21,7 @@ Public Class frmSMSSent
             .MultiSelect = False
             .CheckBoxes = False
             .GridLines = True
-            If LC = 0 Then
+            If LC = Language.English Then
                 .Columns.Add("No.", 50, HorizontalAlignment.Left)
                 .Columns.Add("Customer Name", 220, HorizontalAlignment.Left)
                 .Columns.Add("Mobile No", 140, HorizontalAlignment.Left)
@@ -61,7 +61,7 @@ Public Class frmSMSSent
 
 #Region "Language..."
     Private Sub LoadLanguage()
-        If LC = 1 Then
+        If LC = Language.Chinese Then
             Me.Text = "已发送短信"
             GroupBox1.Text = "短信详细"
             GroupBox2.Text = "发送给"

@@ -27,7 +27,7 @@ Public Class frmSMSSetting
 
 #Region "Load Language"
     Private Sub LoadLanguage()
-        If LC = 1 Then
+        If LC = Language.Chinese Then
             Me.Text = "短信设定"
             Me.Label1.Text = "供应商"
             Me.Label2.Text = "网关地址"
@@ -75,7 +75,7 @@ Public Class frmSMSSetting
 #Region "Save Command"
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         If UpdateRecord() Then
-            If LC = 0 Then
+            If LC = Language.English Then
                 ShowMessage("Setting Saved", "Successful")
             Else
                 ShowMessage("设定已经储存", "成功")
@@ -129,7 +129,7 @@ Public Class frmSMSSetting
             Me.Cursor = Cursors.Default
             txtBalance.Text = balance.ToString
             If balance < 0 Then
-                If LC = 0 Then
+                If LC = Language.English Then
                     ShowWarning("The Gateway Refused : " & balance.ToString, "Warning")
                 Else
                     ShowWarning("网关拒绝 : " & balance.ToString, "警告")

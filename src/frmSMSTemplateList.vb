@@ -26,7 +26,7 @@ Public Class frmSMSTemplateList
             .CheckBoxes = False
             .GridLines = True
 
-            If LC = 0 Then  'English
+            If LC = Language.English Then  'English
                 .Columns.Add("No.", 50, HorizontalAlignment.Left)
                 .Columns.Add("Template Name", 150, HorizontalAlignment.Left)
                 .Columns.Add("Message", 400, HorizontalAlignment.Left)
@@ -60,7 +60,7 @@ Public Class frmSMSTemplateList
     End Sub
 
     Private Sub LoadLanguage()
-        If LC = 1 Then ' Chinese
+        If LC = Language.Chinese Then ' Chinese
             Me.Text = "短信模板"
             Me.GroupBox1.Text = "模板详细"
             Me.Label1.Text = "模板名字"
@@ -166,7 +166,7 @@ Public Class frmSMSTemplateList
     Private Function Validation() As Boolean
         Try
             If txtTemplateName.Text.Trim = String.Empty Then
-                If LC = 0 Then
+                If LC = Language.English Then
                     ShowWarning("Please Key In Template Name", "Warning")
                 Else
                     ShowWarning("请输入模板名字", "警告")
@@ -176,7 +176,7 @@ Public Class frmSMSTemplateList
             End If
 
             If txtMessage.Text.Trim = String.Empty Then
-                If LC = 0 Then
+                If LC = Language.English Then
                     ShowWarning("Please Key In Message", "Warning")
                 Else
                     ShowWarning("请输入短信内容", "警告")
@@ -208,7 +208,7 @@ Public Class frmSMSTemplateList
             txtTemplateName.Text = ProcessNull.GetString(dv(intRow)("TemplateName"))
             txtMessage.Text = ProcessNull.GetString(dv(intRow)("Message"))
 
-            If LC = 0 Then
+            If LC = Language.English Then
                 btnAdd.Text = "&Update"
             Else
                 btnAdd.Text = "更新"
@@ -236,7 +236,7 @@ Public Class frmSMSTemplateList
     Private Sub DeleteRecord()
         Try
             Dim result As DialogResult
-            If LC = 0 Then
+            If LC = Language.English Then
                 result = ShowYesNoCancel("Do You Want To Delete This Record", "Delete Record")
             Else
                 result = ShowYesNoCancel("你确定要删除这个记录", "删除记录")
@@ -270,7 +270,7 @@ Public Class frmSMSTemplateList
     Private Sub ResetEntry()
         txtTemplateName.Clear()
         txtMessage.Clear()
-        If LC = 0 Then
+        If LC = Language.English Then
             btnAdd.Text = "&Add"
         Else
             btnAdd.Text = "添新"

@@ -17,13 +17,13 @@ Public Class frmServicesList
             .GridLines = True
 
             ' LC 0 is English, 1 Chinese and 2 Malay. Any other value adds no columns.
-            If LC = 0 Then
+            If LC = Language.English Then
                 .Columns.Add("No.", 50, HorizontalAlignment.Left)
                 .Columns.Add("Services Name", 250, HorizontalAlignment.Left)
                 .Columns.Add("Point", 80, HorizontalAlignment.Left)
                 .Columns.Add("Created On", 150, HorizontalAlignment.Left)
                 .Columns.Add("Updated On", 150, HorizontalAlignment.Left)
-            ElseIf LC = 1 Then
+            ElseIf LC = Language.Chinese Then
                 .Columns.Add("编号", 50, HorizontalAlignment.Left)
                 .Columns.Add("服务名字", 250, HorizontalAlignment.Left)
                 .Columns.Add("分数", 80, HorizontalAlignment.Left)
@@ -65,7 +65,7 @@ Public Class frmServicesList
 
     Private Sub LoadLanguage()
         ' Only LC = 1 replaces the designer texts. Other values keep the designer's English.
-        If LC = 1 Then
+        If LC = Language.Chinese Then
             Me.Text = "服务目录"
             GroupBox1.Text = "服务详细"
             Label1.Text = "服务名字"
@@ -188,7 +188,7 @@ Public Class frmServicesList
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         If lvwList.CheckedItems.Count = 0 Then
             ' LC 2 shows the Malay warning, and any other LC but 0 the Chinese one.
-            If LC = 0 Then
+            If LC = Language.English Then
                 ShowWarning("Please Select Record To Delete", "Delete Record")
             ElseIf LC = 2 Then
                 ShowWarning("Sila Pilih Rekod Untuk Dipadam", "Memadam Rekod")
@@ -208,9 +208,9 @@ Public Class frmServicesList
         Dim conn As OleDbConnection = Nothing
 
         Try
-            If LC = 0 Then
+            If LC = Language.English Then
                 dr = ShowYesNo("Do You Want To Delete These Services?", "Delete Services")
-            ElseIf LC = 1 Then
+            ElseIf LC = Language.Chinese Then
                 dr = ShowYesNo("您确定要删除这些服务?", "删除服务")
             ElseIf LC = 2 Then
                 dr = ShowYesNo("Kamu Pasti Nak Memadam Perkhidmatan?", "Memadam Perkhidmatan")

@@ -16,7 +16,7 @@ Public Class frmServices_New
     End Sub
 
     Private Sub LoadLanguage()
-        If LC = 1 Then
+        If LC = Language.Chinese Then
             Me.Text = "服务"
             Label1.Text = "服务名字"
             Label2.Text = "分数"
@@ -52,7 +52,7 @@ Public Class frmServices_New
 
     Private Function Validation() As Boolean
         If txtServicesName.Text.Trim = String.Empty Then
-            If LC = 0 Then
+            If LC = Language.English Then
                 ShowWarning("Please Key In Services Name", "Warning")
             Else
                 ShowWarning("请输入服务名字", "警告")
@@ -61,7 +61,7 @@ Public Class frmServices_New
             Return False
         End If
         If Not IsNumeric(txtPoint.Text.Trim) Then
-            If LC = 0 Then
+            If LC = Language.English Then
                 ShowWarning("Please Key In Point As A Number", "Warning")
             Else
                 ShowWarning("请输入数字分数", "警告")

@@ -30,7 +30,7 @@ Public Class frmUser
 
 #Region " Load Language "
     Private Sub LoadLanguage()
-        If LC = 1 Then
+        If LC = Language.Chinese Then
             If modeAdd Then
                 Me.Text = "添新用户"
             Else
@@ -96,7 +96,7 @@ Public Class frmUser
 #Region " Validation "
     Private Function Validation() As Boolean
         If txtFullName.Text.Trim = String.Empty Then
-            If LC = 0 Then
+            If LC = Language.English Then
                 ShowWarning("Please Key In Full Name", "Warning")
             Else
                 ShowWarning("请输入名字", "警告")
@@ -105,7 +105,7 @@ Public Class frmUser
             Return False
         End If
         If txtUserName.Text.Trim = String.Empty Then
-            If LC = 0 Then
+            If LC = Language.English Then
                 ShowWarning("Please Key In User Name", "Warning")
             Else
                 ShowWarning("请输入用户名字", "警告")

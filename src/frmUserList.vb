@@ -17,7 +17,7 @@ Public Class frmUserList
             .HideSelection = False
             .GridLines = True
             ' If LC is not 0, 1 or 2, no columns are added.
-            If LC = 0 Then
+            If LC = Language.English Then
                 .Columns.Add("No.", 50, HorizontalAlignment.Left)
                 .Columns.Add("Name", 250, HorizontalAlignment.Left)
                 .Columns.Add("User Name", 150, HorizontalAlignment.Left)
@@ -25,7 +25,7 @@ Public Class frmUserList
                 .Columns.Add("Allow Delete", 100, HorizontalAlignment.Left)
                 .Columns.Add("Created On", 150, HorizontalAlignment.Left)
                 .Columns.Add("Updated On", 150, HorizontalAlignment.Left)
-            ElseIf LC = 1 Then
+            ElseIf LC = Language.Chinese Then
                 .Columns.Add("编号", 50, HorizontalAlignment.Left)
                 .Columns.Add("名字", 250, HorizontalAlignment.Left)
                 .Columns.Add("用户名字", 150, HorizontalAlignment.Left)
@@ -66,7 +66,7 @@ Public Class frmUserList
     Private Sub LoadLanguage()
         ' Only Chinese replaces the designer captions, so other languages keep the English button
         ' texts.
-        If LC = 1 Then
+        If LC = Language.Chinese Then
             Me.Text = "用户目录"
             btnNew.Text = "添新"
             btnEdit.Text = "更新"
@@ -210,9 +210,9 @@ Public Class frmUserList
         Dim cn As OleDb.OleDbConnection = Nothing
         Try
             ' If LC is not 0, 1 or 2, choice stays unset and nothing is deleted.
-            If LC = 0 Then
+            If LC = Language.English Then
                 choice = ShowYesNo("Do You Want To Delete These User?", "Delete User")
-            ElseIf LC = 1 Then
+            ElseIf LC = Language.Chinese Then
                 choice = ShowYesNo("您确定要删除这些用户?", "删除用户")
             ElseIf LC = 2 Then
                 choice = ShowYesNo("Kamu Pasti Nak Memadam Pengguna?", "Memadam Pengguna")

@@ -1,7 +1,7 @@
 Public Class frmWarning
 
     Private Sub frmWarning_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        If LC = 1 Then btnOK.Text = "确定"
+        If LC = Language.Chinese Then btnOK.Text = "确定"
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click

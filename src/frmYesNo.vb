@@ -3,7 +3,7 @@ Public Class frmYesNo
     ' The answer goes back through blnYesNo, which ShowYesNo returns. Closing any other way is No.
     Private Sub frmYesNo_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         blnYesNo.blnYesNo = Windows.Forms.DialogResult.No
-        If LC = 1 Then
+        If LC = Language.Chinese Then
             btnYes.Text = "要"
             btnNo.Text = "不要"
         End If

@@ -92,7 +92,7 @@ Module modMain
 
         myCon.lblMessage.Text = Message
         myCon.Text = Title
-        If LC = 1 Then
+        If LC = Language.Chinese Then
             myCon.btnYes.Text = "要"
             myCon.btnNo.Text = "不要"
             myCon.btnCancel.Text = "关闭"
@@ -448,7 +448,7 @@ Module modMain
         regSW = Registry.LocalMachine.OpenSubKey("Software", True)
 
         If regSW Is Nothing Then
-            If LC = 0 Then
+            If LC = Language.English Then
                 ShowWarning("Software does not exist in ur local Machine!", "Warning")
             Else
                 ShowWarning("软件还没有注册!", "警告")
