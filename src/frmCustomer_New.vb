@@ -9,7 +9,7 @@ Public Class frmCustomer_New
     ' The customer list that opened the form; it is refreshed after a save.
     Public m_frmCaller As frmCustomerList
     ' The point entry window that opened the form (pageFrm = 2); it has no list to refresh.
-    Public m_frmCaller1 As frmPointMain
+    Public m_frmCallerPoint As frmPointMain
     Public pageFrm As Integer
     Public modeAdd As Boolean = True
     Public CustomerID As Integer

@@ -159,7 +159,7 @@ Public Class frmPointMain
     End Function
     Private Sub btnCustomer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCustomer.Click
         Dim frmCustomer As New frmCustomer_New
-        frmCustomer.m_frmCaller1 = Me
+        frmCustomer.m_frmCallerPoint = Me
         frmCustomer.pageFrm = 2
         frmCustomer.NewLoading()
         frmCustomer.StartPosition = FormStartPosition.CenterScreen

@@ -202,7 +202,7 @@ Public Class frmSMSList
 
     Private Sub btnSenderID_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSenderID.Click
         Dim frmSMSSender As New frmSMSSender
-        frmSMSSender.m_frmCaller1 = Me
+        frmSMSSender.m_frmCallerList = Me
         frmSMSSender.blnRef = 1
         frmSMSSender.StartPosition = FormStartPosition.CenterScreen
         frmSMSSender.ShowDialog()
@@ -210,7 +210,7 @@ Public Class frmSMSList
 
     Private Sub btnSMSTemplate_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSMSTemplate.Click
         Dim frmSMSTemplateList As New frmSMSTemplateList
-        frmSMSTemplateList.m_frmCaller1 = Me
+        frmSMSTemplateList.m_frmCallerList = Me
         frmSMSTemplateList.WindowState = FormWindowState.Maximized
         frmSMSTemplateList.ShowDialog()
     End Sub

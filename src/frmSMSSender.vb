@@ -1,7 +1,7 @@
 Imports System.Data.OleDb
 Public Class frmSMSSender
 
-    Public m_frmCaller1 As frmSMSList
+    Public m_frmCallerList As frmSMSList
 
     Public m_frmCallerSend As frmSMSSend
     Public blnRef As Integer = 0

@@ -6,7 +6,7 @@ Imports System.Data.OleDb
 ''' </summary>
 Public Class frmSMSTemplateList
 
-    Public m_frmCaller1 As frmSMSList
+    Public m_frmCallerList As frmSMSList
 
     Dim modeAdd As Boolean = True
     Dim SMSTemplateID As Integer = 0
