@@ -7,7 +7,7 @@ Public Class frmPointMain
     Private Sub frmPointMain_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Select Case e.KeyCode
             Case Keys.Enter
-                Call btnNext_Click(sender, e)
+                Call btnOK_Click(sender, e)
             Case Keys.Escape
                 Call btnClose_Click(sender, e)
         End Select
@@ -42,7 +42,7 @@ Public Class frmPointMain
         Me.btnOK.Image = My.Resources.resImage.Connect
 
     End Sub
-    Private Sub btnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
+    Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
         ' Blank or whitespace-only input only shows a prompt and never queries the database.
         If txtCardID.Text.Trim <> String.Empty Then
             Dim intCustomerID As Integer = 0
